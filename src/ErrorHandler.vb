@@ -1,0 +1,7 @@
+Public Class ErrorHandler
+
+    Public Shared Sub WriteLog(ByVal msg As String)
+        ' Shows the message in a blocking message box. Nothing is stored.
+        MsgBox(msg)
+    End Sub
+End Class

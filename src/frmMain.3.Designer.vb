@@ -1,0 +1,53 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EditToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UndoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RedoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents toolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CutToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopyToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PasteToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents toolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SelectAllToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CustomizeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OptionsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContentsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents IndexToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SearchToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents toolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImportXmlWidgetToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BuildToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BuildWidgetToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BuildAndUploadToTestSiteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents InsertReplaceTagToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InsertTag As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InsertJavaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents CodeTree1 As GoogleWidgetEditor.CodeTree
+    Friend WithEvents SplitContainer2 As System.Windows.Forms.SplitContainer
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents lblDescription As System.Windows.Forms.Label
+    Friend WithEvents ImportWidgetFromUrlToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripRefresh As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStrip2 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripRefreshTree As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSBAddCodeSnippet As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSBAddContent As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSBAddEnum As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSBUserPref As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSBAddRequire As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSBDelete As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SaveAsTemplateToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopyTestUrlToClipboardToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopyUrlToClipboardToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSBPreviewScreen As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ImportFromClipBoardToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class
