@@ -10,7 +10,7 @@ Partial Public Class Content
     <System.ComponentModel.Description("The Main Code")> _
     <System.ComponentModel.Category("Misc")>
     <ComponentModel.Browsable(False)> _
-    Public Property a() As String
+    Public Property Content() As String
         Get
             Return _content
         End Get
@@ -88,7 +88,7 @@ Partial Public Class Content
         Me.ViewType = ViewType
     End Sub
     ''' <summary>
-    ''' An empty ViewType omits the view attribute. The text in a is written as-is inside the CDATA
+    ''' An empty ViewType omits the view attribute. The Content text is written as-is inside the CDATA
     ''' section, without escaping.
     ''' </summary>
     Public Overloads Overrides Function BuildXml() As String
@@ -98,7 +98,7 @@ Partial Public Class Content
         Else
             x.AppendLine("<Content type=""html"" view=""" & ViewType.ToString & """><![CDATA[")
         End If
-        x.AppendLine(a)
+        x.AppendLine(Content)
         x.AppendLine("]]></Content>")
 
         Return x.ToString

@@ -26,7 +26,7 @@ Public Class HelpFileCollection
         xmlDoc = New XmlDocument
 
         If Path = "" Then
-            xmlDoc.Load(My.Application.Info.DirectoryPath & "\Data\HELP\HELP.xml")
+            xmlDoc.Load(My.Application.Info.DirectoryPath & "\Data\Help\Help.xml")
         Else
             xmlDoc.Load(Path)
         End If

@@ -78,7 +78,7 @@ Public Class RequireLibs
     ''' <summary>
     ''' The argument is stored in a Widget field, so any other type throws InvalidCastException.
     ''' </summary>
-    Public Sub SetParent(ByVal ParentObject As Object) Implements IObjectName.SetParent
+    Public Sub SetParent(ByVal ParentObject As Object)
         _Parent = ParentObject
     End Sub
     <System.ComponentModel.Browsable(False)> _

@@ -51,7 +51,7 @@ Public Class UserPref
     ''' <summary>
     ''' The argument is stored in a UserPrefs field, so any other type throws InvalidCastException.
     ''' </summary>
-    Public Sub SetParent(ByVal ParentObject As Object) Implements IObjectName.SetParent
+    Public Sub SetParent(ByVal ParentObject As Object)
         _Parent = ParentObject
     End Sub
 #End Region
@@ -146,7 +146,7 @@ Public Class UserPref
             Ret.AppendLine("<UserPref name='" & Name & "' display_name='" & Display_name & "' datatype='" & Datatype.ToString & "' default_value='" & Default_value & "'>")
 
             For Each e As EnumValue In _enums
-                Ret.AppendLine("<EnumValue Display_value='" & e.Display_value & "' value='" & e.Value & "'/>")
+                Ret.AppendLine("<EnumValue display_value='" & e.Display_value & "' value='" & e.Value & "'/>")
             Next
 
             Ret.AppendLine("</UserPref>")

@@ -79,7 +79,7 @@ Public Class UserPrefs
     ''' The argument is stored in a ModulePrefs field, so any other type throws
     ''' InvalidCastException.
     ''' </summary>
-    Public Sub SetParent(ByVal ParentObject As Object) Implements IObjectName.SetParent
+    Public Sub SetParent(ByVal ParentObject As Object)
         _Parent = ParentObject
     End Sub
 #Region "Support Properties"

@@ -81,9 +81,8 @@ Public Class Widget
 
         sConvert = ""
 
-        ' Expects the XML declaration as the document's first child, the root as its second, and
-        ' ModulePrefs as the root's first child.
-        mPrf = xdoc.ChildNodes(1).ChildNodes(0)
+        ' Expects ModulePrefs as the root's first child.
+        mPrf = xdoc.DocumentElement.ChildNodes(0)
 
         ModulePrefs.Title = ReadXmlAttribute(mPrf, "title")
         ProjectName = ModulePrefs.Title
@@ -180,7 +179,7 @@ Public Class Widget
             ThisView.Description = ""
             ' InnerText returns the text of CDATA sections without their markers, so view code
             ' comes back as plain text.
-            ThisView.Code = ContentDoc.InnerText
+            ThisView.Content = ContentDoc.InnerText
             Content.Add(ThisView)
         Next
         ' Runs after all parsing, so the file name is used only when ModulePrefs had no title;
@@ -287,7 +286,7 @@ Public Class Widget
         Dim sTags() As String = oTag.ExtractTags(Code, "<%", "%>", True)
         Dim tCodeSnippet As CodeSnippet
         For Each sTag As String In sTags
-            tCodeSnippet = Code_Snippets.Item(sTag)
+            tCodeSnippet = If(Code_Snippets.Contains(sTag), Code_Snippets.Item(sTag), Nothing)
             ' When the lookup yields Nothing, the tag text stays in the output as written.
             If Not tCodeSnippet Is Nothing Then
                 Code = Code.Replace("<%" & sTag & "%>", tCodeSnippet.Code)
@@ -470,18 +469,18 @@ Public Class ModulePrefs
         Dim sBuilder As New System.Text.StringBuilder
         sBuilder.AppendLine("<ModulePrefs title='" & Title & "' ")
         sBuilder.AppendLine(" directory_title = '" & Directory_title & "' ")
-        sBuilder.AppendLine(" Author = '" & Author & "' ")
-        sBuilder.AppendLine(" Author_email = '" & Author_email & "' ")
+        sBuilder.AppendLine(" author = '" & Author & "' ")
+        sBuilder.AppendLine(" author_email = '" & Author_email & "' ")
         sBuilder.AppendLine(" author_link = '" & Author_link & "' ")
         sBuilder.AppendLine(" author_photo = '" & Author_photo & "' ")
         sBuilder.AppendLine(" category = '" & Category.ToString & "' ")
         sBuilder.AppendLine(" category2 = '" & Category2.ToString & "' ")
-        sBuilder.AppendLine(" Render_inline = '" & Render_inline & "' ")
+        sBuilder.AppendLine(" render_inline = '" & Render_inline & "' ")
         sBuilder.AppendLine(" title_url = '" & Title_url & "' ")
-        sBuilder.AppendLine(" Thumbnail = '" & Thumbnail & "' ")
-        sBuilder.AppendLine(" Width = '" & Width & "' ")
-        sBuilder.AppendLine(" Height = '" & Height & "' ")
-        sBuilder.AppendLine(" Description = '" & Description & "' ")
+        sBuilder.AppendLine(" thumbnail = '" & Thumbnail & "' ")
+        sBuilder.AppendLine(" width = '" & Width & "' ")
+        sBuilder.AppendLine(" height = '" & Height & "' ")
+        sBuilder.AppendLine(" description = '" & Description & "' ")
         sBuilder.AppendLine(" scrolling = '" & Scrolling & "'> ")
         If Not String.IsNullOrEmpty(Require) Then sBuilder.AppendLine(Require)
         ' The oAuth block is always emitted, even when all its settings are empty.
@@ -983,7 +982,7 @@ Public Class Require
     Public Function BuildXml() As String
         Dim sBuilder As New System.Text.StringBuilder
         If [Optional] Then
-            sBuilder.AppendLine("<Require optional feature='" & _feature & "'/>")
+            sBuilder.AppendLine("<Require feature='" & _feature & "' optional='true'/>")
         Else
             sBuilder.AppendLine("<Require feature='" & _feature & "'/>")
         End If

@@ -3,13 +3,13 @@ Partial Public Class frmMain
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The help list must be loaded before ShowInfoScreen below looks pages up in it.
-        Help.LoadList("")
+        o_ClassGlobal.Help.LoadList("")
 
         ShowHideMenu(False, False, False, False, False)
         ShowInfoScreen("Home")
         GgeTreeView1.PopulateTree()
         CodeTree1.LoadData(My.Application.Info.DirectoryPath & "\Data\Java\Java.xml")
-        loadFTPSettings(My.Application.Info.DirectoryPath & "\Data\Settings\FTP.xml")
+        o_ClassGlobal.loadFTPSettings(My.Application.Info.DirectoryPath & "\Data\Settings\FTP.xml")
         ShowPreviewScreen(Application.StartupPath & "\Data\Help\Welcome.htm")
         LoadCodeStoreItems(My.Application.Info.DirectoryPath & "\Data\Java\Java.xml")
         SetupCodeMenuItem()
@@ -165,8 +165,8 @@ Partial Public Class frmMain
 
         ' Keys are looked up upper-cased, so page names match regardless of case only if the list
         ' stores its keys upper-cased.
-        If Help.Contains(Page.ToUpper) = True Then
-            oHelp = Help.Item(Page.ToUpper)
+        If o_ClassGlobal.Help.Contains(Page.ToUpper) = True Then
+            oHelp = o_ClassGlobal.Help.Item(Page.ToUpper)
             If oHelp IsNot Nothing Then
                 If oHelp.IsLocal = True Then
                     'load in a file

@@ -36,9 +36,9 @@ Partial Public Class frmMain
                     End If
                     If .ShowDialog = Windows.Forms.DialogResult.OK Then
                         FileName = .FileName
-                        ' The stored path is the full path of the chosen file and is reused as the
-                        ' dialog's starting folder next time.
-                        My.Settings.LAST_OPEN_PATH = System.IO.Path.GetFullPath(FileName)
+                        ' The chosen file's folder is stored and reused as the dialog's starting
+                        ' folder next time.
+                        My.Settings.LAST_OPEN_PATH = System.IO.Path.GetDirectoryName(System.IO.Path.GetFullPath(FileName))
                         If Not String.IsNullOrEmpty(FileName) Then
                             ShowHideMenu(False, False, False, False, False)
                             o_Widget.Save(FileName)
@@ -429,6 +429,10 @@ Partial Public Class frmMain
 
     Private Sub BuildWidgetToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BuildWidgetToolStripMenuItem.Click
         BuildOutPut()
+    End Sub
+
+    Private Sub BuildAndTestShindigToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BuildAndTestShindigToolStripMenuItem.Click
+        BuildTestToFile()
     End Sub
 
     Private Sub TSBPreviewScreen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSBPreviewScreen.Click
