@@ -320,7 +320,7 @@ Partial Public Class frmMain
                     ' The Tag is cleared before the node is removed so the node no longer refers
                     ' to the deleted object.
                     GgeTreeView1.SelectedNode.Tag = Nothing
-                    GgeTreeView1.Nodes.Remove(GgeTreeView1.SelectedNode)
+                    GgeTreeView1.SelectedNode.Remove()
                 End If
             End If
 

@@ -1,12 +1,11 @@
 ''' <summary>
 ''' Answers the modal dialogs that a test's call opens, in the order given, as a user would: each
-''' answer runs once, on the first shown form of its type name.
+''' answer runs once, on the first shown form of its type name, and closes it.
 ''' </summary>
 Friend Class Ui
     Implements IDisposable
     Private WithEvents _Timer As New Timer With {.Interval = 50}
     Private _Answers As New Queue(Of KeyValuePair(Of String, Action(Of Form)))
-    Private _Answered As New List(Of Form)
 
     Public Sub Answer(Of T As Form)(ByVal Action As Action(Of T))
         Answer(GetType(T).Name, Sub(f) Action(CType(f, T)))
@@ -41,8 +40,7 @@ Friend Class Ui
     Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs) Handles _Timer.Tick
         If _Answers.Count = 0 Then Return
         For Each f As Form In Application.OpenForms
-            If f.Visible AndAlso f.GetType().Name = _Answers.Peek().Key AndAlso Not _Answered.Contains(f) Then
-                _Answered.Add(f)
+            If f.Visible AndAlso f.GetType().Name = _Answers.Peek().Key Then
                 _Answers.Dequeue().Value.Invoke(f)
                 Return
             End If

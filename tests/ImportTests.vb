@@ -1,0 +1,49 @@
+Public Class ImportTests
+    <Fact>
+    Public Sub ImportFromFile()
+        Dim Path As String = Ui.TempFile("weather.xml")
+        IO.File.WriteAllText(Path, Gadget.Xml)
+        Using f As New GoogleWidgetEditor.frmMain, ui As New Ui
+            f.Show()
+            ui.AnswerFile(Path)
+            f.ImportXmlWidgetToolStripMenuItem.PerformClick()
+            Gadget.AssertImported(f.GgeTreeView1)
+        End Using
+    End Sub
+
+    ''' <summary>The gadget is served on 127.0.0.1 and downloaded to Data\Temp\Temp.xml first.</summary>
+    <Fact>
+    Public Sub ImportFromUrl()
+        Dim Listener As New Net.HttpListener
+        Dim Port As Integer = New Random().Next(20000, 30000)
+        Listener.Prefixes.Add("http://127.0.0.1:" & Port & "/")
+        Listener.Start()
+        Listener.BeginGetContext(Sub(r)
+                                     Dim Context = Listener.EndGetContext(r)
+                                     Dim Body As Byte() = Text.Encoding.UTF8.GetBytes(Gadget.Xml)
+                                     Context.Response.OutputStream.Write(Body, 0, Body.Length)
+                                     Context.Response.Close()
+                                 End Sub, Nothing)
+        Try
+            Using f As New GoogleWidgetEditor.frmMain, ui As New Ui
+                f.Show()
+                ui.AnswerInput("http://127.0.0.1:" & Port & "/weather.xml")
+                f.ImportWidgetFromUrlToolStripMenuItem.PerformClick()
+                Gadget.AssertImported(f.GgeTreeView1)
+                Assert.Equal(Gadget.Xml, IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data/Temp/Temp.xml")))
+            End Using
+        Finally
+            Listener.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ImportFromClipboard()
+        Using f As New GoogleWidgetEditor.frmMain
+            f.Show()
+            Clipboard.SetText(Gadget.Xml)
+            f.ImportFromClipBoardToolStripMenuItem.PerformClick()
+            Gadget.AssertImported(f.GgeTreeView1)
+        End Using
+    End Sub
+End Class
