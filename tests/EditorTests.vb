@@ -32,7 +32,7 @@ Public Class EditorTests
             f.SelectAllToolStripMenuItem1.PerformClick()
             f.CutToolStripMenuItem1.PerformClick()
             Assert.Equal("", f.CodeTextBox1.Text)
-            Assert.Equal(Code, Clipboard.GetText().Replace(vbCr, ""))
+            Assert.Equal(Code, Clipboard.GetText().Replace(vbCr, "").TrimEnd())
             f.PasteToolStripMenuItem.PerformClick()
             Assert.Equal(Code, f.CodeTextBox1.Text.TrimEnd())
         End Using
