@@ -6,6 +6,7 @@ Friend Class Ui
     Implements IDisposable
     Private WithEvents _Timer As New Timer With {.Interval = 50}
     Private _Answers As New Queue(Of KeyValuePair(Of String, Action(Of Form)))
+    Private _Pending As Boolean
 
     Public Sub Answer(Of T As Form)(ByVal Action As Action(Of T))
         Answer(GetType(T).Name, Sub(f) Action(CType(f, T)))
@@ -38,10 +39,17 @@ Friend Class Ui
     End Sub
 
     Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs) Handles _Timer.Tick
-        If _Answers.Count = 0 Then Return
+        If _Answers.Count = 0 OrElse _Pending Then Return
         For Each f As Form In Application.OpenForms
             If f.Visible AndAlso f.GetType().Name = _Answers.Peek().Key Then
-                _Answers.Dequeue().Value.Invoke(f)
+                ' Run from the form's message loop, not inside this tick, so that a dialog the
+                ' answer opens gets its own answer.
+                Dim Action As Action(Of Form) = _Answers.Dequeue().Value
+                _Pending = True
+                f.BeginInvoke(New MethodInvoker(Sub()
+                                                    _Pending = False
+                                                    Action(f)
+                                                End Sub))
                 Return
             End If
         Next
