@@ -18,8 +18,8 @@ Public Class OptionsTests
                                      End Sub)
             f.OptionsToolStripMenuItem.PerformClick()
         End Using
-        GoogleWidgetEditor.My.Settings.Reload()
-        Assert.Equal("127.0.0.1:2121", GoogleWidgetEditor.My.Settings.FTP_HOST)
-        Assert.Equal("http://127.0.0.1/gadgets", GoogleWidgetEditor.My.Settings.FTP_EXTERNAL_HOST)
+        Global.GoogleWidgetEditor.My.Settings.Reload()
+        Assert.Equal("127.0.0.1:2121", Global.GoogleWidgetEditor.My.Settings.FTP_HOST)
+        Assert.Equal("http://127.0.0.1/gadgets", Global.GoogleWidgetEditor.My.Settings.FTP_EXTERNAL_HOST)
     End Sub
 End Class

@@ -31,7 +31,7 @@ Public Class ProjectTests
             ui.AnswerFile(Path)
             f.SaveAsToolStripMenuItem.PerformClick()
             Assert.True(IO.File.Exists(Path))
-            Assert.Equal(IO.Path.GetDirectoryName(Path), GoogleWidgetEditor.My.Settings.LAST_OPEN_PATH)
+            Assert.Equal(IO.Path.GetDirectoryName(Path), Global.GoogleWidgetEditor.My.Settings.LAST_OPEN_PATH)
             Assert.False(f.Widget.IsDirty)
         End Using
         Using f As New GoogleWidgetEditor.frmMain, ui As New Ui
