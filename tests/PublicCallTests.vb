@@ -1,0 +1,36 @@
+Imports GoogleWidgetEditor
+
+Public Class PublicCallTests
+    <Fact>
+    Public Sub FormatCodeBreaksLines()
+        Assert.Equal("a;" & vbCrLf & "b", CodeFormatter.FormatCode("a;b"))
+        Assert.Equal("if(x){" & "y;" & vbCrLf & "}" & vbCrLf & "'a;b'", CodeFormatter.FormatCode("if(x){y;}'a;b'"))
+        Assert.Equal("x" & vbCrLf & "// c", CodeFormatter.FormatCode("x// c"))
+    End Sub
+
+    <Fact>
+    Public Sub JavaListGivesTheNamesOfTheRootsChildren()
+        Dim Path As String = Ui.TempFile("list.xml")
+        IO.File.WriteAllText(Path, "<?xml version='1.0'?><Api><Class Name='Prefs'><Method Name='getString'/></Class><Class Name='Tabs'/></Api>")
+        Dim List As New ClassJavaList
+        List.Load(Path)
+        Assert.Equal({"Prefs", "Tabs"}, List.GetCurrentLevel())
+    End Sub
+
+    <Fact>
+    Public Sub FtpProfilesAreWrittenAndReadBack()
+        Dim Path As String = Ui.TempFile("FTP.xml")
+        Dim Profiles As New ClassFTPSettings
+        Profiles.Add("Test", "127.0.0.1", "me", "secret", 2121)
+        Profiles.Save(Path)
+        Assert.Throws(Of ArgumentException)(Sub() Profiles.Add("Test", "other", "me"))
+
+        Dim Global1 As New ClassGlobal
+        Global1.loadFTPSettings(Path)
+        Dim Read As ClassFTPSetting = Global1.FTPSettings("Test")
+        Assert.Equal({"127.0.0.1", "me", "secret"}, {Read.Host, Read.UserName, Read.Password})
+        Assert.Equal(2121, Read.Port)
+        Global1.loadFTPSettings(Path & ".missing")
+        Assert.Empty(Global1.FTPSettings)
+    End Sub
+End Class
