@@ -723,6 +723,7 @@ Partial Class frmMain
         Me.BuildAndTestShindigToolStripMenuItem.Name = "BuildAndTestShindigToolStripMenuItem"
         Me.BuildAndTestShindigToolStripMenuItem.Size = New System.Drawing.Size(229, 22)
         Me.BuildAndTestShindigToolStripMenuItem.Text = "Build Test On Shindig"
+        Me.BuildAndTestShindigToolStripMenuItem.Visible = False
         '
         'ToolStripSeparator11
         '
