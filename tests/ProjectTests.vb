@@ -41,4 +41,47 @@ Public Class ProjectTests
             Assert.Equal("Saved", f.GgeTreeView1.Nodes(0).Text)
         End Using
     End Sub
+
+    ''' <summary>File > Save As Template writes Data\Project Templates\Mine.TXml, which New then offers.</summary>
+    <Fact>
+    Public Sub SaveAsTemplateIsOfferedByNew()
+        Dim Template As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data/Project Templates/Mine.TXml")
+        Try
+            Using f As New GoogleWidgetEditor.frmMain, ui As New Ui
+                f.Show()
+                Clipboard.SetText(Gadget.Xml)
+                f.ImportFromClipBoardToolStripMenuItem.PerformClick()
+                ui.AnswerInput("Mine")
+                f.SaveAsTemplateToolStripMenuItem.PerformClick()
+                ui.AnswerMessage(DialogResult.No)
+                ui.Answer(Of GoogleWidgetEditor.frmNew)(Sub(d)
+                                                            d.txtProjectName.Text = "From Mine"
+                                                            d.cboTemplate.SelectedItem = "Mine"
+                                                            d.OK_Button.PerformClick()
+                                                        End Sub)
+                f.NewToolStripMenuItem.PerformClick()
+                Assert.Equal("From Mine", f.GgeTreeView1.Nodes(0).Text)
+                Assert.Equal("color", f.Widget.ModulePrefs.UserPrefs(0).Name)
+            End Using
+        Finally
+            IO.File.Delete(Template)
+        End Try
+    End Sub
+
+    ''' <summary>Cancel at the save prompt keeps the changed project; a new project needs a name.</summary>
+    <Fact>
+    Public Sub NewAsksToSaveAndNeedsAName()
+        Using f As New GoogleWidgetEditor.frmMain, ui As New Ui
+            f.Show()
+            Clipboard.SetText(Gadget.Xml)
+            f.ImportFromClipBoardToolStripMenuItem.PerformClick()
+            ui.AnswerMessage(DialogResult.Cancel)
+            f.NewToolStripButton.PerformClick()
+            Assert.Equal("Weather", f.GgeTreeView1.Nodes(0).Text)
+            ui.AnswerMessage(DialogResult.No)
+            ui.Answer(Of GoogleWidgetEditor.frmNew)(Sub(d) d.OK_Button.PerformClick())
+            ui.AnswerMessage(DialogResult.OK)
+            f.CloseProjectToolStripMenuItem.PerformClick()
+        End Using
+    End Sub
 End Class
