@@ -10,9 +10,7 @@ Public Class BuildTests
         Global.GoogleWidgetEditor.My.Settings.FTP_USERNAME = "gwe-ftp"
         Global.GoogleWidgetEditor.My.Settings.FTP_PASSWORD = "gwe-ftp"
         Global.GoogleWidgetEditor.My.Settings.FTP_EXTERNAL_HOST = "http://127.0.0.1/gadgets"
-        f.Show()
-        Clipboard.SetText(Gadget.Xml)
-        f.ImportFromClipBoardToolStripMenuItem.PerformClick()
+        Gadget.Open(f)
         f.Widget.ProjectName = "Test " & Guid.NewGuid().ToString("N")
         Return f.Widget.GetCleanedProjectName()
     End Function

@@ -3,9 +3,7 @@ Imports GoogleWidgetEditor
 Public Class EditorTests
     ''' <summary>Opens a project from the clipboard and shows its home content in the code box.</summary>
     Private Function OpenHome(ByVal f As frmMain) As Content
-        f.Show()
-        Clipboard.SetText(Gadget.Xml)
-        f.ImportFromClipBoardToolStripMenuItem.PerformClick()
+        Gadget.Open(f)
         Ui.ClickNode(f.GgeTreeView1, f.GgeTreeView1.Nodes(0).Nodes("Content").Nodes(0))
         Return f.Widget.Content(0)
     End Function

@@ -11,6 +11,13 @@ Friend Module Gadget
         "<Content type='html' view='canvas'><![CDATA[<div>canvas</div>]]></Content>" &
         "</Module>"
 
+    ''' <summary>Shows the main window and imports Xml from the clipboard.</summary>
+    Public Sub Open(ByVal f As GoogleWidgetEditor.frmMain)
+        f.Show()
+        Clipboard.SetText(Xml)
+        f.ImportFromClipBoardToolStripMenuItem.PerformClick()
+    End Sub
+
     ''' <summary>The tree shows what Xml holds.</summary>
     Public Sub AssertImported(ByVal Tree As TreeView)
         Dim Project As TreeNode = Tree.Nodes(0)

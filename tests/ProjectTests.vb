@@ -48,9 +48,7 @@ Public Class ProjectTests
         Dim Template As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data/Project Templates/Mine.TXml")
         Try
             Using f As New GoogleWidgetEditor.frmMain, ui As New Ui
-                f.Show()
-                Clipboard.SetText(Gadget.Xml)
-                f.ImportFromClipBoardToolStripMenuItem.PerformClick()
+                Gadget.Open(f)
                 ui.AnswerInput("Mine")
                 f.SaveAsTemplateToolStripMenuItem.PerformClick()
                 ui.AnswerMessage(DialogResult.No)
@@ -72,9 +70,7 @@ Public Class ProjectTests
     <Fact>
     Public Sub NewAsksToSaveAndNeedsAName()
         Using f As New GoogleWidgetEditor.frmMain, ui As New Ui
-            f.Show()
-            Clipboard.SetText(Gadget.Xml)
-            f.ImportFromClipBoardToolStripMenuItem.PerformClick()
+            Gadget.Open(f)
             ui.AnswerMessage(DialogResult.Cancel)
             f.NewToolStripButton.PerformClick()
             Assert.Equal("Weather", f.GgeTreeView1.Nodes(0).Text)

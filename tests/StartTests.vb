@@ -37,9 +37,7 @@ Public Class StartTests
     <Fact>
     Public Sub InfoBrowserButtonsGoHome()
         Using f As New frmMain
-            f.Show()
-            Clipboard.SetText(Gadget.Xml)
-            f.ImportFromClipBoardToolStripMenuItem.PerformClick()
+            Gadget.Open(f)
             Ui.ClickNode(f.GgeTreeView1, f.GgeTreeView1.Nodes(0).Nodes("Content").Nodes(0))
             Assert.False(f.InfoBox.Visible)
             f.TSBBack.PerformClick()
