@@ -12,9 +12,7 @@ Public Class ClassJavaList
     Public Sub Load(ByVal FileName As String)
         m_xmld = New Xml.XmlDocument()
         m_xmld.Load(FileName)
-        ' Takes the document's second child node, which is the root element only when one node,
-        ' such as the XML declaration, comes before it.
-        CurrNode = m_xmld.ChildNodes(1)
+        CurrNode = m_xmld.DocumentElement
 
     End Sub
 

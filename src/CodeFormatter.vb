@@ -12,18 +12,19 @@ Public Class CodeFormatter
         Dim NextLine As Boolean = False
         Dim XMLProperty As Stack(Of String)
         Dim BreakBlock As Boolean = False
+        Dim Quote As String = ""
         Dim Prev As String = ""
         XMLProperty = New Stack(Of String)
         Dim i As Integer
         For i = 0 To Rest.Length - 1
             c = Rest.Substring(i, 1)
-            ' Double and single quotes share one toggle, so any quote character starts or ends the
-            ' unsplit run.
+            ' A quote starts the unsplit run, and only the same kind of quote ends it.
             If (c = Chr(34)) Or (c = Chr(39)) Then
                 If (BreakBlock = True) Then
-                    BreakBlock = False
+                    If c = Quote Then BreakBlock = False
                 Else
                     BreakBlock = True
+                    Quote = c
                 End If
             End If
             If (BreakBlock = False) Then

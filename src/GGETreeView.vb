@@ -19,7 +19,8 @@ Public Class GGETreeView
 
 #Region "Properties"
     ''' <summary>
-    ''' Setting this does not rebuild the tree. Call PopulateTree afterwards.
+    ''' Setting this does not rebuild the tree. Call PopulateTree afterwards. The widget gets the
+    ''' tree as its parent, so its edits mark it dirty from then on.
     ''' </summary>
     Public Property WidgetClass() As Widget
         Get
@@ -27,6 +28,7 @@ Public Class GGETreeView
         End Get
         Set(ByVal value As Widget)
             _widgetClass = value
+            If value IsNot Nothing Then value.SetParent(Me)
         End Set
     End Property
 #End Region

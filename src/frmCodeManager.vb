@@ -16,6 +16,8 @@ Public Class frmCodeManager
     Private Sub ShowEntry(ByVal Entry As CodeStore)
         PropertyGrid1.SelectedObject = Entry
         For Each Box As TextBox In New TextBox() {txtCode, txtCode2, txtRequireLib}
+            ' Mono keeps a cleared binding writing to its old entry, so it is told to write no more.
+            For Each OldBinding As Binding In Box.DataBindings : OldBinding.DataSourceUpdateMode = DataSourceUpdateMode.Never : Next
             Box.DataBindings.Clear()
             Box.Text = ""
             If Entry IsNot Nothing Then Box.DataBindings.Add("Text", Entry, CStr(Box.Tag), False, DataSourceUpdateMode.OnPropertyChanged)
@@ -33,6 +35,7 @@ Public Class frmCodeManager
 
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         Dim oCodeStore As New CodeStore
+        Dim AddItem As New AddItem
         AddItem.AddPropertyGrid.SelectedObject = oCodeStore
         If AddItem.ShowDialog() = Windows.Forms.DialogResult.OK Then
             CodeTree1.CodeStoreCollection.Add(oCodeStore)

@@ -52,11 +52,13 @@ Partial Public Class frmMain
                 Dim oCont As Content = CType(Container.ClassObject, Content)
 
                 ' A control cannot hold two bindings for the same property, so the previous node's
-                ' "Text" binding must go before the new one is added.
+                ' "Text" binding must go before the new one is added. Mono keeps a cleared binding
+                ' writing to its old object, so it is told to write no more first.
+                For Each OldBinding As Binding In CodeTextBox1.DataBindings : OldBinding.DataSourceUpdateMode = DataSourceUpdateMode.Never : Next
                 CodeTextBox1.DataBindings.Clear()
-                ' With OnValidation, typed code reaches the model only when the editor validates,
-                ' for example on losing focus, not on each keystroke.
-                CodeTextBox1.DataBindings.Add(New System.Windows.Forms.Binding("Text", oCont, "Content", False, System.Windows.Forms.DataSourceUpdateMode.OnValidation))
+                ' With OnPropertyChanged, typed code reaches the model on each keystroke, so a menu
+                ' command right after typing sees it.
+                CodeTextBox1.DataBindings.Add(New System.Windows.Forms.Binding("Text", oCont, "Content", False, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
 
                 ' Colouring runs after binding so it applies to the newly bound text.
                 o_CodeHilight.ColorCode()
@@ -66,8 +68,9 @@ Partial Public Class frmMain
             ElseIf Container.ClassType = ClassContainer.enumClassType.CodeSnippet Then
                 Dim oCont As CodeSnippet = CType(Container.ClassObject, CodeSnippet)
 
+                For Each OldBinding As Binding In CodeTextBox1.DataBindings : OldBinding.DataSourceUpdateMode = DataSourceUpdateMode.Never : Next
                 CodeTextBox1.DataBindings.Clear()
-                CodeTextBox1.DataBindings.Add(New System.Windows.Forms.Binding("Text", oCont, "Code", True, System.Windows.Forms.DataSourceUpdateMode.OnValidation))
+                CodeTextBox1.DataBindings.Add(New System.Windows.Forms.Binding("Text", oCont, "Code", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
 
                 o_CodeHilight.ColorCode()
                 ShowCodePropertyGrid(Container.ClassObject)
@@ -330,6 +333,8 @@ Partial Public Class frmMain
     Public Sub AddRequirements()
 
         Dim oRequire As New Require
+        ' Each add gets a fresh dialog: under Mono a reused one's drop-down lists stay disabled.
+        Dim AddItem As New AddItem
         AddItem.AddPropertyGrid.SelectedObject = oRequire
 
         If AddItem.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -344,6 +349,7 @@ Partial Public Class frmMain
 
     Public Sub AddUserPref()
         Dim nUSerPref As New UserPref
+        Dim AddItem As New AddItem
         AddItem.AddPropertyGrid.SelectedObject = nUSerPref
 
         If AddItem.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -364,6 +370,7 @@ Partial Public Class frmMain
             ' only for that node type.
             Dim oUserPref As UserPref = CType(Container.ClassObject, UserPref)
             Dim nEnum As New EnumValue
+            Dim AddItem As New AddItem
             AddItem.AddPropertyGrid.SelectedObject = nEnum
             ' The enum joins the model and the tree only on OK. A cancelled dialog leaves both
             ' unchanged.
@@ -380,6 +387,7 @@ Partial Public Class frmMain
 
     Private Sub AddContent()
         Dim nContent As New Content
+        Dim AddItem As New AddItem
         AddItem.AddPropertyGrid.SelectedObject = nContent
         If AddItem.ShowDialog() = Windows.Forms.DialogResult.OK Then
             o_Widget.Content.Add(nContent)
@@ -391,6 +399,7 @@ Partial Public Class frmMain
 
     Private Sub AddCodeSnippet()
         Dim nCodeSnippet As New CodeSnippet
+        Dim AddItem As New AddItem
         AddItem.AddPropertyGrid.SelectedObject = nCodeSnippet
         If AddItem.ShowDialog() = Windows.Forms.DialogResult.OK Then
             o_Widget.Code_Snippets.Add(nCodeSnippet)
@@ -449,13 +458,14 @@ Partial Public Class frmMain
             oOpenFile.RestoreDirectory = True
             If oOpenFile.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 Try
+                    ' The file is loaded into the existing o_Widget instance rather than a new
+                    ' one.
+                    LoadItems(oOpenFile.FileName, o_Widget)
+                    ' Taken only once the file has loaded, so a failed open keeps the project's file.
                     FileName = oOpenFile.FileName
                     ' The folder is remembered so the next open dialog starts there. An empty
                     ' setting falls back to the bundled examples.
                     My.Settings.LAST_OPEN_PATH = System.IO.Path.GetDirectoryName(System.IO.Path.GetFullPath(FileName))
-                    ' The file is loaded into the existing o_Widget instance rather than a new
-                    ' one.
-                    LoadItems(FileName, o_Widget)
                     ShowHideMenu(False, False, False, False, False)
                     GgeTreeView1.WidgetClass = o_Widget
                     GgeTreeView1.PopulateTree()
@@ -588,6 +598,7 @@ Partial Public Class frmMain
                 If oOpenFile.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                     sFile = oOpenFile.FileName
                     o_Widget = New Widget
+                    FileName = ""
                     o_Widget.ImportWidget(sFile)
                     GgeTreeView1.WidgetClass = o_Widget
                     GgeTreeView1.PopulateTree()

@@ -82,6 +82,7 @@ Partial Public Class frmMain
             If Not String.IsNullOrEmpty(code) Then
                 Dim o_CodeSnippet As New CodeSnippet
                 o_CodeSnippet.Code = code
+                Dim AddItem As New AddItem
                 AddItem.AddPropertyGrid.SelectedObject = o_CodeSnippet
                 If AddItem.ShowDialog() = DialogResult.OK Then
                     o_Widget.Code_Snippets.Add(o_CodeSnippet)
@@ -125,12 +126,12 @@ Partial Public Class frmMain
             If CheckISDirty() = True Then
                 Dim frmnew As New frmNew
                 If frmnew.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                    o_Widget = Nothing
-                    ' Clearing the path makes the next Save prompt for a file instead of
-                    ' overwriting the previous project.
-                    FileName = ""
                     Dim projectname As String = frmnew.ProjectName
                     If Not String.IsNullOrEmpty(projectname) Then
+                        o_Widget = Nothing
+                        ' Clearing the path makes the next Save prompt for a file instead of
+                        ' overwriting the previous project.
+                        FileName = ""
                         If String.IsNullOrEmpty(frmnew.TemplateName) Then
                             o_Widget = New Widget
                         Else
@@ -178,7 +179,8 @@ Partial Public Class frmMain
 
             URL = BuildTestUrl(View)
 
-            ShowPreviewScreen(URL, False)
+            ' An empty URL means a setting was missing and has been reported.
+            If URL <> "" Then ShowPreviewScreen(URL, False)
 
             Return True
 
@@ -193,7 +195,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' builds url that is used by ig.sandbox.gmodules.com
     ''' </summary>
-    ''' <returns>string if ok else boolean false</returns>
+    ''' <returns>the url if ok, else an empty string</returns>
     ''' <remarks></remarks>
     Private Function BuildTestUrl(Optional ByVal View As String = "") As String
         Dim Url As String = String.Empty
@@ -201,12 +203,12 @@ Partial Public Class frmMain
 
         If String.IsNullOrEmpty(My.Settings.FTP_EXTERNAL_HOST) Then
             MsgBox("Please Enter a value for FTP_EXTERNAL_HOST in settings", MsgBoxStyle.Exclamation)
-            Return False
+            Return ""
         End If
 
         If String.IsNullOrEmpty(o_Widget.ProjectName) Then
             MsgBox("Please Enter a Project Name", MsgBoxStyle.Exclamation)
-            Return False
+            Return ""
         End If
 
         Host = My.Settings.FTP_EXTERNAL_HOST.Replace("http://", "")
@@ -250,10 +252,10 @@ Partial Public Class frmMain
 
             Dim ftpclient As New FTP.FTPclient(My.Settings.FTP_HOST, My.Settings.FTP_USERNAME, My.Settings.FTP_PASSWORD)
 
-            ' A failed upload is only logged; the method still returns True, so the caller goes on
-            ' to show the preview.
+            ' A failed upload is reported and returns False, so the caller shows no preview.
             If Not ftpclient.Upload(My.Application.Info.DirectoryPath & "\" & o_Widget.GetCleanedProjectName & ".xml", o_Widget.GetCleanedProjectName & ".xml") Then
                 ErrorHandler.WriteLog("Error Uploading File")
+                Return False
             End If
 
             Return True
@@ -305,17 +307,17 @@ Partial Public Class frmMain
         Try
             If String.IsNullOrEmpty(My.Settings.FTP_HOST) Then
                 MsgBox("Please Enter a value for FTP_HOST in settings", MsgBoxStyle.Exclamation)
-                Return False
+                Return ""
             End If
 
             If String.IsNullOrEmpty(My.Settings.FTP_USERNAME) Then
                 MsgBox("Please Enter a value for FTP_USERNAME in settings", MsgBoxStyle.Exclamation)
-                Return False
+                Return ""
             End If
 
             If String.IsNullOrEmpty(o_Widget.ProjectName) Then
                 MsgBox("Please Enter a Project Name", MsgBoxStyle.Exclamation)
-                Return False
+                Return ""
             End If
 
             ' Only FTP_HOST is checked; the returned address uses FTP_EXTERNAL_HOST as stored,
@@ -457,12 +459,14 @@ Partial Public Class frmMain
 
     Private Sub CopyTestUrlToClipboardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyTestUrlToClipboardToolStripMenuItem.Click
         Clipboard.Clear()
-        Clipboard.SetText(BuildTestUrl(""))
+        Dim Url As String = BuildTestUrl("")
+        If Url <> "" Then Clipboard.SetText(Url)
     End Sub
 
     Private Sub CopyUrlToClipboardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyUrlToClipboardToolStripMenuItem.Click
         Clipboard.Clear()
-        Clipboard.SetText(BuildUploadUrl())
+        Dim Url As String = BuildUploadUrl()
+        If Url <> "" Then Clipboard.SetText(Url)
 
     End Sub
 
@@ -676,8 +680,8 @@ Partial Public Class frmMain
                     CodeTextBox1.SelectedText = o_CodeStore.Code
                 Case "New Api Code"
                     CodeTextBox1.SelectedText = o_CodeStore.Code2
-                ' The "Example Code" item inserts nothing.
                 Case "Example Code"
+                    CodeTextBox1.SelectedText = o_CodeStore.Example
                 Case Else
                     CodeTextBox1.SelectedText = o_CodeStore.Code
             End Select
