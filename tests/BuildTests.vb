@@ -125,6 +125,18 @@ Public Class BuildTests
             Global.GoogleWidgetEditor.My.Settings.FTP_EXTERNAL_HOST = ""
             ui.AnswerMessage(DialogResult.OK)
             f.CopyTestUrlToClipboardToolStripMenuItem.PerformClick()
+            Assert.False(Clipboard.ContainsText())
+        End Using
+    End Sub
+
+    ''' <summary>A refused upload is reported and gives False, so no preview follows.</summary>
+    <Fact>
+    Public Sub FailedUploadGivesNoPreview()
+        Using f As New frmMain, ui As New Ui
+            Open(f)
+            Global.GoogleWidgetEditor.My.Settings.FTP_PASSWORD = "wrong"
+            ui.AnswerMessage(DialogResult.OK)
+            Assert.False(f.UploadPreview())
         End Using
     End Sub
 End Class

@@ -13,7 +13,10 @@ Public Class CodeBoxTests
         End Using
     End Sub
 
-    ''' <summary>Tools > Code Manager: an entry added and edited there is saved to the store and shows in the Code Box.</summary>
+    ''' <summary>
+    ''' Tools > Code Manager: an entry added and edited there is saved to the store and shows in the
+    ''' Code Box; what is typed for one entry stays with it when another is picked.
+    ''' </summary>
     <Fact>
     Public Sub CodeManagerSavesANewEntry()
         Dim Store As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data/Java/Java.xml")
@@ -22,6 +25,10 @@ Public Class CodeBoxTests
             Using f As New frmMain, ui As New Ui
                 f.Show()
                 ui.Answer(Of frmCodeManager)(Sub(d)
+                                                 Dim Prefs As TreeNode = d.CodeTree1.Nodes("Code").Nodes("gadgets").Nodes("Prefs")
+                                                 Ui.ClickNode(d.CodeTree1, Prefs.Nodes("getString"))
+                                                 d.txtRequireLib.Text = "minimessage"
+                                                 Ui.ClickNode(d.CodeTree1, Prefs.Nodes("set"))
                                                  d.btnAdd.PerformClick()
                                                  d.txtCode.Text = "fade();"
                                                  d.txtRequireLib.Text = "flash"
@@ -41,6 +48,10 @@ Public Class CodeBoxTests
             Dim Saved As CodeStore = Tree.CodeStoreCollection.Last()
             Assert.Equal({"fadeIn", "effects", "fade();", "flash"}, {Saved.Name, Saved.Name_Space, Saved.Code, Saved.RequireLib})
             Assert.Equal(7, Tree.CodeStoreCollection.Count)
+            Dim GetString As CodeStore = Tree.CodeStoreCollection.First(Function(c) c.Name = "getString")
+            Assert.Equal("minimessage", GetString.RequireLib)
+            Assert.StartsWith("var prefs = new _IG_Prefs", GetString.Code)
+            Assert.Equal("setprefs", Tree.CodeStoreCollection.First(Function(c) c.Name = "set").RequireLib)
         Finally
             IO.File.WriteAllText(Store, Original)
         End Try

@@ -36,6 +36,22 @@ Public Class EditorTests
         End Using
     End Sub
 
+    ''' <summary>Typed code reaches its own view at once, and the view left keeps its code.</summary>
+    <Fact>
+    Public Sub TypedCodeStaysWithItsView()
+        Using f As New frmMain
+            OpenHome(f)
+            Dim Views As TreeNode = f.GgeTreeView1.Nodes(0).Nodes("Content")
+            f.CodeTextBox1.Text = "var a = 1;"
+            Ui.ClickNode(f.GgeTreeView1, Views.Nodes(1))
+            Assert.Equal("<div>canvas</div>", f.CodeTextBox1.Text.TrimEnd())
+            f.CodeTextBox1.Text = "var b = 2;"
+            Ui.ClickNode(f.GgeTreeView1, Views.Nodes(0))
+            Assert.Equal("var a = 1;", f.CodeTextBox1.Text.TrimEnd())
+            Assert.Equal({"var a = 1;", "var b = 2;"}, f.Widget.Content.Select(Function(c) c.Content.TrimEnd()))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ConvertSelectionToSnippet()
         Using f As New frmMain, ui As New Ui
@@ -78,6 +94,10 @@ Public Class EditorTests
             Item.PerformClick()
             Assert.Equal("gadgets.window.adjustHeight();_IG_AdjustIFrameHeight();<div>home</div>", f.CodeTextBox1.Text.TrimEnd())
             Assert.Equal(1, f.Widget.RequireLibs.Where(Function(r) r.Feature = "dynamic-height").Count)
+            Dim Util As ToolStripMenuItem = CType(CType(f.InsertJavaToolStripMenuItem.DropDownItems("gadgets"), ToolStripMenuItem).DropDownItems("util"), ToolStripMenuItem)
+            f.CodeTextBox1.Select(0, 0)
+            CType(Util.DropDownItems(0), ToolStripMenuItem).DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = "Example Code").PerformClick()
+            Assert.StartsWith("function init() {", f.CodeTextBox1.Text)
         End Using
     End Sub
 End Class

@@ -3,11 +3,20 @@ Public Class ImportTests
     Public Sub ImportFromFile()
         Dim Path As String = Ui.TempFile("weather.xml")
         IO.File.WriteAllText(Path, Gadget.Xml)
+        Dim Project As String = Ui.TempFile("Earlier.WXml")
         Using f As New GoogleWidgetEditor.frmMain, ui As New Ui
             f.Show()
+            ui.AnswerFile(Project)
+            f.SaveAsToolStripMenuItem.PerformClick()
             ui.AnswerFile(Path)
             f.ImportXmlWidgetToolStripMenuItem.PerformClick()
             Gadget.AssertImported(f.GgeTreeView1)
+            ' The import has no file of its own, so the first Save asks for one.
+            Dim Saved As String = Ui.TempFile("Weather.WXml")
+            ui.AnswerFile(Saved)
+            f.SaveToolStripButton.PerformClick()
+            Assert.True(IO.File.Exists(Saved))
+            Assert.DoesNotContain("Weather", IO.File.ReadAllText(Project))
         End Using
     End Sub
 

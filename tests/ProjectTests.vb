@@ -78,6 +78,38 @@ Public Class ProjectTests
             ui.Answer(Of GoogleWidgetEditor.frmNew)(Sub(d) d.OK_Button.PerformClick())
             ui.AnswerMessage(DialogResult.OK)
             f.CloseProjectToolStripMenuItem.PerformClick()
+            Assert.Equal("Weather", f.Widget.ProjectName)
+            ui.AnswerMessage(DialogResult.No)
+            ui.Answer(Of GoogleWidgetEditor.frmNew)(Sub(d)
+                                                        d.txtProjectName.Text = "Next"
+                                                        d.OK_Button.PerformClick()
+                                                    End Sub)
+            f.NewToolStripMenuItem.PerformClick()
+            Assert.Equal("Next", f.GgeTreeView1.Nodes(0).Text)
+        End Using
+    End Sub
+
+    ''' <summary>A failed Open keeps the project's file; an edit after a save makes Open ask first.</summary>
+    <Fact>
+    Public Sub SavedProjectKeepsItsFileAndAsksAfterAnEdit()
+        Dim Path As String = Ui.TempFile("Kept.WXml")
+        Dim Bad As String = IO.Path.Combine(IO.Path.GetDirectoryName(Path), "Bad.WXml")
+        IO.File.WriteAllText(Bad, "not a project")
+        Using f As New GoogleWidgetEditor.frmMain, ui As New Ui
+            Gadget.Open(f)
+            ui.AnswerFile(Path)
+            f.SaveAsToolStripMenuItem.PerformClick()
+            ui.AnswerFile(Bad)
+            ui.AnswerMessage(DialogResult.OK)
+            f.OpenToolStripMenuItem.PerformClick()
+            Ui.ClickNode(f.GgeTreeView1, f.GgeTreeView1.Nodes(0).Nodes("Content").Nodes(0))
+            f.CodeTextBox1.Text = "edited"
+            Assert.True(f.Widget.IsDirty)
+            ui.AnswerMessage(DialogResult.Cancel)
+            f.OpenToolStripButton.PerformClick()
+            f.SaveToolStripButton.PerformClick()
+            Assert.Equal("not a project", IO.File.ReadAllText(Bad))
+            Assert.Contains("edited", IO.File.ReadAllText(Path))
         End Using
     End Sub
 End Class

@@ -6,15 +6,19 @@ Public Class PublicCallTests
         Assert.Equal("a;" & vbCrLf & "b", CodeFormatter.FormatCode("a;b"))
         Assert.Equal("if(x){" & "y;" & vbCrLf & "}" & vbCrLf & "'a;b'", CodeFormatter.FormatCode("if(x){y;}'a;b'"))
         Assert.Equal("x" & vbCrLf & "// c", CodeFormatter.FormatCode("x// c"))
+        Assert.Equal("msg=""it's"";" & vbCrLf & "a=1;" & vbCrLf & "b=2;" & vbCrLf, CodeFormatter.FormatCode("msg=""it's"";a=1;b=2;"))
     End Sub
 
     <Fact>
     Public Sub JavaListGivesTheNamesOfTheRootsChildren()
         Dim Path As String = Ui.TempFile("list.xml")
-        IO.File.WriteAllText(Path, "<?xml version='1.0'?><Api><Class Name='Prefs'><Method Name='getString'/></Class><Class Name='Tabs'/></Api>")
+        IO.File.WriteAllText(Path, "<?xml version='1.0'?><!-- names --><Api><Class Name='Prefs'><Method Name='getString'/></Class><Class Name='Tabs'/></Api>")
         Dim List As New ClassJavaList
         List.Load(Path)
         Assert.Equal({"Prefs", "Tabs"}, List.GetCurrentLevel())
+        IO.File.WriteAllText(Path, "<Api><Class Name='Tabs'/></Api>")
+        List.Load(Path)
+        Assert.Equal({"Tabs"}, List.GetCurrentLevel())
     End Sub
 
     <Fact>

@@ -54,12 +54,15 @@ Public Class StartTests
         Using f As New frmMain, ui As New Ui
             f.Show()
             Dim Version As String = Nothing
+            Dim Closers As IButtonControl() = Nothing
             ui.Answer(Of frmAboutBox)(Sub(d)
                                           Version = d.LabelVersion.Text
-                                          d.Close()
+                                          Closers = {d.OKButton, d.AcceptButton, d.CancelButton}
+                                          d.OKButton.PerformClick()
                                       End Sub)
             f.AboutToolStripMenuItem.PerformClick()
             Assert.Equal("Version " & GetType(frmMain).Assembly.GetName().Version.ToString(), Version)
+            Assert.All(Closers, Sub(b) Assert.Same(Closers(0), b))
         End Using
     End Sub
 

@@ -58,6 +58,24 @@ Public Class TreeTests
         End Using
     End Sub
 
+    ''' <summary>Each add shows a dialog of its own: under Mono a reused one's drop-down lists stay disabled.</summary>
+    <Fact>
+    Public Sub EachAddShowsAFreshDialog()
+        Using f As New frmMain, ui As New Ui
+            Gadget.Open(f)
+            Ui.ClickNode(f.GgeTreeView1, f.GgeTreeView1.Nodes(0))
+            Dim Shown As New List(Of AddItem)
+            For Each Add As ToolStripItem In {f.tsAddContent, f.tsAddRequirements}
+                ui.Answer(Of AddItem)(Sub(d)
+                                          Shown.Add(d)
+                                          d.Cancel_Button.PerformClick()
+                                      End Sub)
+                Add.PerformClick()
+            Next
+            Assert.NotSame(Shown(0), Shown(1))
+        End Using
+    End Sub
+
     ''' <summary>Sets grid properties, checking that a listed value is one the grid offers, then OK.</summary>
     Private Sub Fill(ByVal d As AddItem, ByVal ParamArray NameValues() As String)
         Dim Item As Object = d.AddPropertyGrid.SelectedObject
