@@ -128,7 +128,6 @@ Partial Public Class frmMain
                 If frmnew.ShowDialog() = Windows.Forms.DialogResult.OK Then
                     Dim projectname As String = frmnew.ProjectName
                     If Not String.IsNullOrEmpty(projectname) Then
-                        o_Widget = Nothing
                         ' Clearing the path makes the next Save prompt for a file instead of
                         ' overwriting the previous project.
                         FileName = ""
