@@ -107,11 +107,12 @@ Public Class ClassCodeColor
 
   
     ''' <summary>
-    ''' Braces delimit RTF groups and tabs need the \tab control word. For example, "{ x }" becomes
-    ''' "\{ x \}".
+    ''' Backslashes start RTF control words, braces delimit RTF groups and tabs need the \tab control
+    ''' word. For example, "{ x }" becomes "\{ x \}" and "a\n" becomes "a\\n".
     ''' </summary>
     Private Function EscapeChars(ByVal Data As String) As String
         Dim Line As String = Data
+        Line = Line.Replace("\", "\\")
         Line = Line.Replace("{", "\{")
         Line = Line.Replace("}", "\}")
         Line = Line.Replace(vbTab, "\tab ")
@@ -121,8 +122,8 @@ Public Class ClassCodeColor
         Return New Point(0, 0)
     End Function
     ''' <summary>
-    ''' Case-insensitive. A control word swallows the single space after it, so "\cf2  " has two
-    ''' spaces to keep the visible one before the keyword.
+    ''' Case-insensitive, and a keyword keeps the case it was typed in. A control word swallows the
+    ''' single space after it, so "\cf2  " has two spaces to keep the visible one before the keyword.
     ''' </summary>
     Private Function KeyWordsColor(ByVal Code As String) As String
         Dim KeyWords() As Object = {"abstract", "boolean", "break", "byte", "case", "catch", "char", "class", "const", _
@@ -137,13 +138,13 @@ Public Class ClassCodeColor
         Dim Key As String
         For Each Key In KeyWords
             If CodeLine.ToLower.Contains(" " & Key.ToLower & " ") Then
-                Dim Pos As Integer = CodeLine.IndexOf(Key)
+                Dim Pos As Integer = CodeLine.ToLower.IndexOf(" " & Key.ToLower & " ") + 1
                 Dim Temp As String = CodeLine.ToLower.Substring(Pos + Key.Length, 1)
                 Select Case Temp
                     Case "(", Chr(92)
-                        CodeLine = Replace(CodeLine, " " & Key & " ", "\cf2  " & Key & " \cf0 ", 1, -1, CompareMethod.Text)
+                        CodeLine = System.Text.RegularExpressions.Regex.Replace(CodeLine, " " & Key & " ", "\cf2 $0\cf0 ", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                     Case " "
-                        CodeLine = Replace(CodeLine, " " & Key & " ", "\cf2  " & Key & " \cf0 ", 1, -1, CompareMethod.Text)
+                        CodeLine = System.Text.RegularExpressions.Regex.Replace(CodeLine, " " & Key & " ", "\cf2 $0\cf0 ", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                 End Select
             ElseIf CodeLine.ToLower.StartsWith(Key.ToLower) Then
                 ' A keyword at line start is coloured only when followed by '(', a backslash or a
@@ -151,14 +152,14 @@ Public Class ClassCodeColor
                 Dim Temp As String = If(CodeLine.Length > Key.Length, CodeLine.ToLower.Substring(Key.Length, 1), "")
                 Select Case Temp
                     Case "(", Chr(92)
-                        CodeLine = Replace(CodeLine, Key, "\cf2" & Key & "\cf0", 1, -1, CompareMethod.Text)
+                        CodeLine = Replace(CodeLine, Key, "\cf2" & CodeLine.Substring(0, Key.Length) & "\cf0", 1, 1, CompareMethod.Text)
                     Case " "
-                        CodeLine = Replace(CodeLine, Key, "\cf2" & Key & "\cf0 ", 1, -1, CompareMethod.Text)
+                        CodeLine = Replace(CodeLine, Key, "\cf2" & CodeLine.Substring(0, Key.Length) & "\cf0 ", 1, 1, CompareMethod.Text)
                 End Select
             ElseIf CodeLine.ToLower.StartsWith(Key.ToLower & " ") Then
                 CodeLine = Replace(CodeLine, Key, "\cf2" & Key & "\cf0  ", 1, -1, CompareMethod.Text)
             ElseIf CodeLine.ToLower.EndsWith(" " & Key.ToLower) Then
-                CodeLine = Replace(CodeLine, Key, "\cf2  " & Key & " \cf0", 1, -1, CompareMethod.Text)
+                CodeLine = CodeLine.Substring(0, CodeLine.Length - Key.Length) & "\cf2 " & CodeLine.Substring(CodeLine.Length - Key.Length) & "\cf0"
             End If
         Next
         Return CodeLine
@@ -173,7 +174,7 @@ Public Class ClassCodeColor
         Dim Functions As String
         For Each Functions In Funtions
             If CodeLine.ToLower.Contains(Functions.ToLower) Then
-                CodeLine = Replace(CodeLine, Functions, "\cf2 " & Functions & " \cf0", 1, -1, CompareMethod.Text)
+                CodeLine = System.Text.RegularExpressions.Regex.Replace(CodeLine, Functions, "\cf2 $0\cf0 ", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
             End If
         Next
         Return CodeLine

@@ -136,13 +136,14 @@ Public Class ClassFTPSettings
     End Sub
 
     ''' <summary>
-    ''' Writes every profile as XML. An existing file is overwritten, not appended to.
+    ''' Writes every profile as XML, in UTF-16 as its declaration says. An existing file is
+    ''' overwritten, not appended to.
     ''' </summary>
     Public Sub Save(ByVal filename As String)
         Dim s As New XmlSerializer(GetType(ClassFTPSettings))
         Dim sw As New System.IO.StringWriter()
         s.Serialize(sw, Me)
-        My.Computer.FileSystem.WriteAllText(filename, sw.ToString(), False, System.Text.Encoding.Default)
+        My.Computer.FileSystem.WriteAllText(filename, sw.ToString(), False, System.Text.Encoding.Unicode)
 
     End Sub
 

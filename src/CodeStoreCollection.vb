@@ -13,7 +13,7 @@ Public Class CodeStoreCollection
 
     ''' <summary>
     ''' XmlSerializer writes only the items of a collection type, not IsDirty or the parent. The
-    ''' file is overwritten using the system's default ANSI code page.
+    ''' file is overwritten in UTF-16, as the XML declaration says.
     ''' </summary>
     Public Sub Save(ByVal filename As String)
 
@@ -24,7 +24,7 @@ Public Class CodeStoreCollection
         writer.Serialize(sw, Me)
 
         'Write the Xml into a file
-        My.Computer.FileSystem.WriteAllText(filename, sw.ToString, False, Encoding.Default)
+        My.Computer.FileSystem.WriteAllText(filename, sw.ToString, False, Encoding.Unicode)
     End Sub
 
 

@@ -88,6 +88,7 @@ Partial Class HelpSystem
         '
         'TabControl1
         '
+        Me.TabControl1.ContextMenuStrip = Me.ContextMenuStrip1
         Me.TabControl1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TabControl1.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TabControl1.Location = New System.Drawing.Point(0, 0)

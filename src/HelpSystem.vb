@@ -46,7 +46,10 @@ Public Class HelpSystem
 
     Private Sub CloseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseToolStripMenuItem.Click
         If TabControl1.SelectedTab IsNot Nothing Then
+            Dim o_Page As TabPage = TabControl1.SelectedTab
             TabControl1.TabPages.Remove(TabControl1.SelectedTab)
+            ' A removed page is not disposed by the tabs, so its browser is released here.
+            o_Page.Dispose()
         End If
     End Sub
 
@@ -126,7 +129,10 @@ Public Class HelpSystem
 
     Private Sub TSBClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSBClose.Click
         If TabControl1.SelectedTab IsNot Nothing Then
+            Dim o_Page As TabPage = TabControl1.SelectedTab
             TabControl1.TabPages.Remove(TabControl1.SelectedTab)
+            ' A removed page is not disposed by the tabs, so its browser is released here.
+            o_Page.Dispose()
         End If
     End Sub
 #End Region

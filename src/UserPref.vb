@@ -31,7 +31,7 @@ Public Class UserPref
             .Name = Name
             .Display_name = Display_name
             .Default_value = Default_value
-            .Datatype = Datatype
+            .Datatype = Datatype.ToString
         End With
         Enums = New Enums_Collection
         Enums.ParentPref = Me.Name
@@ -137,16 +137,16 @@ Public Class UserPref
     Public Function BuildXml() As String
         Dim Ret As New StringBuilder
         ' With no choices the element closes itself. Otherwise it wraps one EnumValue per choice.
-        ' Field values are inserted inside single quotes as they are.
+        ' Field values are escaped, so a quote or an ampersand in them keeps the XML well formed.
         If Enums.Count = 0 Then
             '<UserPref name="aNumber" datatype="int" display_name="Number " default_value="54"/>
-            Ret.AppendLine("<UserPref name='" & Name & "' display_name='" & Display_name & "' datatype='" & Datatype.ToString & "' default_value='" & Default_value & "'/>")
+            Ret.AppendLine("<UserPref name='" & System.Security.SecurityElement.Escape(Name) & "' display_name='" & System.Security.SecurityElement.Escape(Display_name) & "' datatype='" & Datatype.ToString & "' default_value='" & System.Security.SecurityElement.Escape(Default_value) & "'/>")
         Else
             '<UserPref display_name="Color selection" name="Color" datatype="enum" default_value="Blue">
-            Ret.AppendLine("<UserPref name='" & Name & "' display_name='" & Display_name & "' datatype='" & Datatype.ToString & "' default_value='" & Default_value & "'>")
+            Ret.AppendLine("<UserPref name='" & System.Security.SecurityElement.Escape(Name) & "' display_name='" & System.Security.SecurityElement.Escape(Display_name) & "' datatype='" & Datatype.ToString & "' default_value='" & System.Security.SecurityElement.Escape(Default_value) & "'>")
 
             For Each e As EnumValue In _enums
-                Ret.AppendLine("<EnumValue display_value='" & e.Display_value & "' value='" & e.Value & "'/>")
+                Ret.AppendLine("<EnumValue display_value='" & System.Security.SecurityElement.Escape(e.Display_value) & "' value='" & System.Security.SecurityElement.Escape(e.Value) & "'/>")
             Next
 
             Ret.AppendLine("</UserPref>")

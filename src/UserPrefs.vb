@@ -26,8 +26,8 @@ Public Class UserPrefs
         item.SetParent(Me)
     End Sub
     ''' <summary>
-    ''' Datatype is a String property, so the enum is stored as its number. For example, [string]
-    ''' becomes "2".
+    ''' Datatype is a String property, so the enum is stored as its name. For example, [string]
+    ''' becomes "string".
     ''' </summary>
     Public Overloads Function Add(ByVal Name As String, ByVal Display_name As String, ByVal Default_value As String, ByVal Datatype As UserPref.EnumDataType) As UserPref
         Dim oPref As New UserPref
@@ -36,7 +36,7 @@ Public Class UserPrefs
             .Name = Name
             .Display_name = Display_name
             .Default_value = Default_value
-            .Datatype = Datatype
+            .Datatype = Datatype.ToString
         End With
         Return Add(oPref)
     End Function

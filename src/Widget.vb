@@ -223,14 +223,15 @@ Public Class Widget
     End Function
     ''' <summary>
     ''' XmlSerializer writes public read/write properties only. The Parent links and ObjectName are
-    ''' left out, while IsDirty is stored. An existing file is overwritten.
+    ''' left out, while IsDirty is stored. An existing file is overwritten, in UTF-16 as the XML
+    ''' declaration says.
     ''' </summary>
     Public Sub Save(ByVal filename As String)
         Dim tWidget As Widget = Me
         Dim oX As System.Xml.Serialization.XmlSerializer = New System.Xml.Serialization.XmlSerializer(GetType(Widget))
         Dim oStringBuilder As System.IO.StringWriter = New System.IO.StringWriter
         oX.Serialize(oStringBuilder, tWidget)
-        My.Computer.FileSystem.WriteAllText(filename, oStringBuilder.ToString, False, System.Text.Encoding.Default)
+        My.Computer.FileSystem.WriteAllText(filename, oStringBuilder.ToString, False, System.Text.Encoding.Unicode)
     End Sub
 
     Public Sub AddRequireLibs(ByVal Feature As String)
@@ -314,12 +315,12 @@ Public Class Widget
             .Author_affiliation = Author_affiliation
             .Screenshot = Screenshot
             .Thumbnail = Thumbnail
-            .Category = Category
+            .Category = If(Category = "", ModulePrefs.enumGoogleCategorys.Tools, [Enum].Parse(GetType(ModulePrefs.enumGoogleCategorys), Category, True))
             .Description = Description
             .Render_inline = Render_inline
             .Height = Height
             .Width = Width
-            .Scaling = Scaling
+            .Scaling = Scaling <> "" AndAlso CBool(Scaling)
         End With
     End Sub
 
@@ -467,20 +468,22 @@ Public Class ModulePrefs
     ''' </summary>
     Public Function BuildXml(Optional ByVal Require As String = "") As String
         Dim sBuilder As New System.Text.StringBuilder
-        sBuilder.AppendLine("<ModulePrefs title='" & Title & "' ")
-        sBuilder.AppendLine(" directory_title = '" & Directory_title & "' ")
-        sBuilder.AppendLine(" author = '" & Author & "' ")
-        sBuilder.AppendLine(" author_email = '" & Author_email & "' ")
-        sBuilder.AppendLine(" author_link = '" & Author_link & "' ")
-        sBuilder.AppendLine(" author_photo = '" & Author_photo & "' ")
+        sBuilder.AppendLine("<ModulePrefs title='" & System.Security.SecurityElement.Escape(Title) & "' ")
+        sBuilder.AppendLine(" directory_title = '" & System.Security.SecurityElement.Escape(Directory_title) & "' ")
+        sBuilder.AppendLine(" author = '" & System.Security.SecurityElement.Escape(Author) & "' ")
+        sBuilder.AppendLine(" author_email = '" & System.Security.SecurityElement.Escape(Author_email) & "' ")
+        sBuilder.AppendLine(" author_location = '" & System.Security.SecurityElement.Escape(Author_location) & "' ")
+        sBuilder.AppendLine(" author_link = '" & System.Security.SecurityElement.Escape(Author_link) & "' ")
+        sBuilder.AppendLine(" author_photo = '" & System.Security.SecurityElement.Escape(Author_photo) & "' ")
         sBuilder.AppendLine(" category = '" & Category.ToString & "' ")
         sBuilder.AppendLine(" category2 = '" & Category2.ToString & "' ")
-        sBuilder.AppendLine(" render_inline = '" & Render_inline & "' ")
-        sBuilder.AppendLine(" title_url = '" & Title_url & "' ")
-        sBuilder.AppendLine(" thumbnail = '" & Thumbnail & "' ")
-        sBuilder.AppendLine(" width = '" & Width & "' ")
-        sBuilder.AppendLine(" height = '" & Height & "' ")
-        sBuilder.AppendLine(" description = '" & Description & "' ")
+        sBuilder.AppendLine(" render_inline = '" & System.Security.SecurityElement.Escape(Render_inline) & "' ")
+        sBuilder.AppendLine(" title_url = '" & System.Security.SecurityElement.Escape(Title_url) & "' ")
+        sBuilder.AppendLine(" screenshot = '" & System.Security.SecurityElement.Escape(Screenshot) & "' ")
+        sBuilder.AppendLine(" thumbnail = '" & System.Security.SecurityElement.Escape(Thumbnail) & "' ")
+        sBuilder.AppendLine(" width = '" & System.Security.SecurityElement.Escape(Width) & "' ")
+        sBuilder.AppendLine(" height = '" & System.Security.SecurityElement.Escape(Height) & "' ")
+        sBuilder.AppendLine(" description = '" & System.Security.SecurityElement.Escape(Description) & "' ")
         sBuilder.AppendLine(" scrolling = '" & Scrolling & "'> ")
         If Not String.IsNullOrEmpty(Require) Then sBuilder.AppendLine(Require)
         ' The oAuth block is always emitted, even when all its settings are empty.
@@ -505,7 +508,8 @@ Public Class ModulePrefs
         End Get
         Set(ByVal value As Boolean)
             _IsDirty = value
-            SetDirty()
+            ' Only setting the flag reaches the widget; clearing it leaves the widget as it is.
+            If value Then SetDirty()
         End Set
     End Property
     Protected ReadOnly Property Parent() As Object
@@ -515,6 +519,8 @@ Public Class ModulePrefs
     End Property
     Public Sub SetParent(ByVal ParentObject As Object)
         _Parent = ParentObject
+        ' oAuth edits reach the same widget.
+        _oAuth.SetParent(ParentObject)
     End Sub
     <System.ComponentModel.Description("Category of the Widget")> _
     <System.ComponentModel.Category("Google")> _
@@ -901,13 +907,13 @@ Public Class oAuth
     Public Function BuildXml()
         Dim sBuilder As New System.Text.StringBuilder
         sBuilder.AppendLine("<oAuth>")
-        sBuilder.AppendLine("<Service name=""" & ServiceName & """>")
-        sBuilder.AppendLine(" <Access url=""" & Access_Url & """ method=""" & Access_Method.ToString.ToUpper & """ />")
-        sBuilder.AppendLine(" <Request url=""" & Request_Url & """ method=""" & Request_Method.ToString.ToUpper & """ />")
+        sBuilder.AppendLine("<Service name=""" & System.Security.SecurityElement.Escape(ServiceName) & """>")
+        sBuilder.AppendLine(" <Access url=""" & System.Security.SecurityElement.Escape(Access_Url) & """ method=""" & Access_Method.ToString.ToUpper & """ />")
+        sBuilder.AppendLine(" <Request url=""" & System.Security.SecurityElement.Escape(Request_Url) & """ method=""" & Request_Method.ToString.ToUpper & """ />")
         ' The callback is appended as a query parameter, so Authorization_Url "auth" with callback
         ' "cb" gives "auth?oauth_callback=cb". The "?oauth_callback=" part appears even when both
         ' are empty.
-        sBuilder.AppendLine("<Authorization url=""" & Authorization_Url & "?oauth_callback=" & Authorization_callback & """ /> ")
+        sBuilder.AppendLine("<Authorization url=""" & System.Security.SecurityElement.Escape(Authorization_Url & "?oauth_callback=" & Authorization_callback) & """ /> ")
         sBuilder.AppendLine("</Service>")
         sBuilder.AppendLine("</oAuth>")
         Return sBuilder.ToString

@@ -24,9 +24,9 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub CodeTree1_NodeDoubleClicked(ByRef Node As CodeStore) Handles CodeTree1.NodeDoubleClicked
-        ' Clipboard.SetText throws on null or empty text, so a snippet with no code fails here.
+        ' Clipboard.SetText throws on null or empty text, so a snippet with no code copies nothing.
         Clipboard.Clear()
-        Clipboard.SetText(Node.Code)
+        If Not String.IsNullOrEmpty(Node.Code) Then Clipboard.SetText(Node.Code)
     End Sub
 
     Private Sub CodeTree1_NodeSelected(ByRef Node As CodeStore) Handles CodeTree1.NodeSelected
@@ -35,9 +35,10 @@ Partial Public Class frmMain
 
     Private Sub GgeTreeView1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles GgeTreeView1.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Right Then
+            ' A right-click does not itself change the TreeView selection, so the node under the
+            ' mouse is selected here and the menu is built for it.
+            If GgeTreeView1.GetNodeAt(e.Location) IsNot Nothing Then GgeTreeView1.SelectedNode = GgeTreeView1.GetNodeAt(e.Location)
             If GgeTreeView1.SelectedNode IsNot Nothing Then
-                ' The menu is built for the currently selected node. A right-click does not itself
-                ' change the TreeView selection.
                 ShowHideContextMenu(CType(GgeTreeView1.SelectedNode.Tag, ClassContainer).ClassType)
             End If
         End If
@@ -125,7 +126,7 @@ Partial Public Class frmMain
         TableInput.Visible = True
         PropertyGrid1.SelectedObject = oProperty
         ' The code editor spans both table rows, filling the space the hidden grid would use.
-        TableInput.SetRow(CodeTextBox1, 1)
+        TableInput.SetRow(CodeTextBox1, 0)
         TableInput.SetRowSpan(CodeTextBox1, 2)
         ShowHideCutCopyPaster(True)
     End Sub
@@ -545,12 +546,15 @@ Partial Public Class frmMain
                 End If
                 My.Computer.Network.DownloadFile(Url, sPath)
                 If My.Computer.FileSystem.FileExists(sPath) Then
-                    o_Widget = New Widget
+                    ' Imported into a widget of its own first, so a file that cannot be imported
+                    ' leaves the current project, its file and its tree as they were.
+                    Dim oImport As New Widget
+                    oImport.ImportWidget(sPath)
+                    o_Widget = oImport
                     ' An imported project has no file of its own. Clearing FileName and marking it
                     ' dirty makes the next save ask for a location instead of keeping the previous
                     ' project's path.
                     FileName = ""
-                    o_Widget.ImportWidget(sPath)
                     GgeTreeView1.WidgetClass = o_Widget
                     GgeTreeView1.PopulateTree()
                 End If
@@ -558,7 +562,7 @@ Partial Public Class frmMain
                 ShowPreviewScreen(Application.StartupPath & "\Data\Help\Welcome.htm")
             End If
         Catch ex As Exception
-            ' Download and import errors are only logged, and the current project stays loaded.
+            ' Download and import errors are reported, and the current project stays loaded.
             ErrorHandler.WriteLog(ex.Message)
         End Try
     End Sub
@@ -568,22 +572,28 @@ Partial Public Class frmMain
         Dim SourceText As String
         SourceText = Clipboard.GetText()
 
-        If String.IsNullOrEmpty(SourceText) = False Then
-            If My.Computer.FileSystem.FileExists(sPath) Then
-                My.Computer.FileSystem.DeleteFile(sPath)
-            End If
-            ' Written with the system ANSI code page, so the temp file uses that encoding.
-            My.Computer.FileSystem.WriteAllText(sPath, SourceText, False, System.Text.Encoding.Default)
+        Try
+            If String.IsNullOrEmpty(SourceText) = False Then
+                If My.Computer.FileSystem.FileExists(sPath) Then
+                    My.Computer.FileSystem.DeleteFile(sPath)
+                End If
+                ' Written with the system ANSI code page, so the temp file uses that encoding.
+                My.Computer.FileSystem.WriteAllText(sPath, SourceText, False, System.Text.Encoding.Default)
 
-            If My.Computer.FileSystem.FileExists(sPath) Then
-                o_Widget = New Widget
-                FileName = ""
-                o_Widget.ImportWidget(sPath)
-                GgeTreeView1.WidgetClass = o_Widget
-                GgeTreeView1.PopulateTree()
+                If My.Computer.FileSystem.FileExists(sPath) Then
+                    Dim oImport As New Widget
+                    oImport.ImportWidget(sPath)
+                    o_Widget = oImport
+                    FileName = ""
+                    GgeTreeView1.WidgetClass = o_Widget
+                    GgeTreeView1.PopulateTree()
+                End If
+                o_Widget.IsDirty = True
             End If
-            o_Widget.IsDirty = True
-        End If
+        Catch ex As Exception
+            ' Text that is not a gadget is reported, and the current project stays loaded.
+            ErrorHandler.WriteLog(ex.Message)
+        End Try
 
 
     End Sub
@@ -597,11 +607,13 @@ Partial Public Class frmMain
                 oOpenFile.Filter = "Xml File (*.xml)|*.xml"
                 If oOpenFile.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                     sFile = oOpenFile.FileName
-                    o_Widget = New Widget
+                    Dim oImport As New Widget
+                    oImport.ImportWidget(sFile)
+                    o_Widget = oImport
                     FileName = ""
-                    o_Widget.ImportWidget(sFile)
                     GgeTreeView1.WidgetClass = o_Widget
                     GgeTreeView1.PopulateTree()
+                    o_Widget.IsDirty = True
                 End If
             End If
         Catch ex As Exception

@@ -51,11 +51,11 @@ Public Class BaseItem
 
     End Sub
     Public Sub Save(ByVal filename As String)
-        ' The serializer is built for BaseItem itself, not for the runtime type of the instance.
-        Dim s As New XmlSerializer(GetType(BaseItem))
+        ' The serializer is built for the runtime type of the instance, so derived items are written.
+        Dim s As New XmlSerializer(Me.GetType())
         Dim sw As New StringWriter()
         s.Serialize(sw, Me)
-        My.Computer.FileSystem.WriteAllText(filename, sw.ToString, False, System.Text.Encoding.Default)
+        My.Computer.FileSystem.WriteAllText(filename, sw.ToString, False, System.Text.Encoding.Unicode)
 
     End Sub
 
