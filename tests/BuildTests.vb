@@ -41,25 +41,27 @@ Public Class BuildTests
         Assert.Contains("<p><%nope%></p>", w.BuildXml(""))
     End Sub
 
-    ''' <summary>What Build Widget writes, the importer reads back the same.</summary>
+    ''' <summary>What Build Widget writes, the importer reads back the same, quotes and ampersands too.</summary>
     <Fact>
     Public Sub BuiltWidgetImportsBack()
         Dim w As New Widget
-        w.ModulePrefs.Title = "Round"
-        w.ModulePrefs.Author = "Ann"
-        w.ModulePrefs.Width = "250"
-        w.ModulePrefs.Description = "Shows"
+        w.ModulePrefs.Title = "Ann's Round"
+        w.SetModPrefs(Author:="Ann & Bo", Width:="250", Description:="Shows 'it'", Screenshot:="shot.png")
+        w.ModulePrefs.Author_location = "Oslo"
+        w.ModulePrefs.oAuth.Access_Url = "http://auth/access?a=1&b=2"
         w.RequireLibs.Add("tabs", True)
         w.RequireLibs.Add("setprefs")
-        w.ModulePrefs.AddUserPref("color", "Colour", "r", UserPref.EnumDataType.enum).Enums.Add("Red", "r")
+        w.ModulePrefs.AddUserPref("color", "Bo's colour", "r&b", UserPref.EnumDataType.enum).Enums.Add("Red & blue", "r")
         Dim Path As String = Ui.TempFile("round.xml")
         IO.File.WriteAllText(Path, w.BuildXml(""))
 
         Dim Back As New Widget
         Back.ImportWidget(Path)
-        Assert.Equal({"Ann", "250", "Shows"}, {Back.ModulePrefs.Author, Back.ModulePrefs.Width, Back.ModulePrefs.Description})
+        Dim m As ModulePrefs = Back.ModulePrefs
+        Assert.Equal({"Ann's Round", "Ann & Bo", "250", "Shows 'it'", "shot.png", "Oslo"}, {m.Title, m.Author, m.Width, m.Description, m.Screenshot, m.Author_location})
         Assert.Equal({True, False}, Back.RequireLibs.Select(Function(r) r.Optional))
-        Assert.Equal("Red", Back.ModulePrefs.UserPrefs(0).Enums("r").Display_value)
+        Assert.Equal({"Bo's colour", "r&b", "enum"}, {m.UserPrefs(0).Display_name, m.UserPrefs(0).Default_value, m.UserPrefs(0).Datatype})
+        Assert.Equal("Red & blue", m.UserPrefs(0).Enums("r").Display_value)
     End Sub
 
     <Fact>

@@ -43,6 +43,7 @@ Public Class CodeBoxTests
                 f.CodeManagerToolStripMenuItem.PerformClick()
                 Assert.NotNull(f.CodeTree1.Nodes("Code").Nodes("effects").Nodes("fadeIn"))
             End Using
+            Call New Xml.XmlDocument().Load(Store)
             Dim Tree As New CodeTree
             Tree.LoadData(Store)
             Dim Saved As CodeStore = Tree.CodeStoreCollection.Last()

@@ -31,6 +31,8 @@ Public Class ProjectTests
             ui.AnswerFile(Path)
             f.SaveAsToolStripMenuItem.PerformClick()
             Assert.True(IO.File.Exists(Path))
+            ' The file is in the encoding its XML declaration names.
+            Call New Xml.XmlDocument().Load(Path)
             Assert.Equal(IO.Path.GetDirectoryName(Path), Global.GoogleWidgetEditor.My.Settings.LAST_OPEN_PATH)
             Assert.False(f.Widget.IsDirty)
         End Using

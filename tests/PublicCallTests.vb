@@ -25,14 +25,15 @@ Public Class PublicCallTests
     Public Sub FtpProfilesAreWrittenAndReadBack()
         Dim Path As String = Ui.TempFile("FTP.xml")
         Dim Profiles As New ClassFTPSettings
-        Profiles.Add("Test", "127.0.0.1", "me", "secret", 2121)
+        Profiles.Add("Test", "127.0.0.1", "me", "sécret", 2121)
         Profiles.Save(Path)
+        Call New Xml.XmlDocument().Load(Path)
         Assert.Throws(Of ArgumentException)(Sub() Profiles.Add("Test", "other", "me"))
 
         Dim Global1 As New ClassGlobal
         Global1.loadFTPSettings(Path)
         Dim Read As ClassFTPSetting = Global1.FTPSettings("Test")
-        Assert.Equal({"127.0.0.1", "me", "secret"}, {Read.Host, Read.UserName, Read.Password})
+        Assert.Equal({"127.0.0.1", "me", "sécret"}, {Read.Host, Read.UserName, Read.Password})
         Assert.Equal(2121, Read.Port)
         Global1.loadFTPSettings(Path & ".missing")
         Assert.Empty(Global1.FTPSettings)
