@@ -38,7 +38,7 @@ Public Class Widget
 
     ''' <summary>
     ''' Each child gets this widget as its parent so that its edits reach SetDirty. A child object
-    ''' assigned later through a property setter is not linked this way.
+    ''' assigned later through a property setter is not linked this way, except ModulePrefs.
     ''' </summary>
     Public Sub New()
         ModulePrefs = New ModulePrefs
@@ -351,6 +351,8 @@ Public Class Widget
         End Get
         Set(ByVal value As ModulePrefs)
             _ModulePrefs = value
+            ' One read from a project file is linked too, so its edits and its oAuth's reach SetDirty.
+            value.SetParent(Me)
         End Set
     End Property
 
