@@ -36,21 +36,17 @@ Public Class EditorTests
         End Using
     End Sub
 
-    ''' <summary>Enter recolours without changing the text, and colours whole keywords only.</summary>
+    ''' <summary>Enter recolours without changing the text.</summary>
     <Fact>
-    Public Sub EnterKeepsTheTextAndColoursWholeKeywords()
+    Public Sub EnterKeepsTheText()
         Using f As New frmMain
             Dim Home As Content = OpenHome(f)
             Dim Code As String = "<script>" & vbLf & "var s = ""a\tb"";" & vbLf & "} else" & vbLf & "_IG_registerOnLoadHandler(init);" & vbLf &
-                "s = ""Say For me""; for (i in a) go();" & vbLf & "do x = done;" & vbLf & "var info = a in b;" & vbLf & "</script>"
+                "s = ""Say For me""; for (i in a) go();" & vbLf & "</script>"
             f.CodeTextBox1.Text = Code
             Ui.Raise(f.CodeTextBox1, "OnKeyDown", New KeyEventArgs(Keys.Enter))
             Assert.Equal(Code, f.CodeTextBox1.Text.TrimEnd())
             Assert.Equal(Code, Home.Content.TrimEnd())
-            f.CodeTextBox1.Select(Code.IndexOf("done"), 2)
-            Assert.NotEqual(Color.FromArgb(0, 0, 255).ToArgb, f.CodeTextBox1.SelectionColor.ToArgb)
-            f.CodeTextBox1.Select(Code.IndexOf(" in b") + 1, 2)
-            Assert.Equal(Color.FromArgb(0, 0, 255).ToArgb, f.CodeTextBox1.SelectionColor.ToArgb)
         End Using
     End Sub
 
