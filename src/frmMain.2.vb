@@ -37,7 +37,8 @@ Partial Public Class frmMain
         If e.Button = Windows.Forms.MouseButtons.Right Then
             ' A right-click does not itself change the TreeView selection, so the node under the
             ' mouse is selected here and the menu is built for it.
-            If GgeTreeView1.GetNodeAt(e.Location) IsNot Nothing Then GgeTreeView1.SelectedNode = GgeTreeView1.GetNodeAt(e.Location)
+            Dim o_Node As TreeNode = GgeTreeView1.GetNodeAt(e.Location)
+            If o_Node IsNot Nothing Then GgeTreeView1.SelectedNode = o_Node
             If GgeTreeView1.SelectedNode IsNot Nothing Then
                 ShowHideContextMenu(CType(GgeTreeView1.SelectedNode.Tag, ClassContainer).ClassType)
             End If
