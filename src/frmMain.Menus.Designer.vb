@@ -1,6 +1,17 @@
 Partial Class frmMain
     Inherits System.Windows.Forms.Form
 
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents FileToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NewToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents toolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SaveToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveAsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents toolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PrintToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrintPreviewToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents toolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents EditToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents UndoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
@@ -25,29 +36,13 @@ Partial Class frmMain
     Friend WithEvents BuildWidgetToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents BuildAndUploadToTestSiteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents InsertReplaceTagToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents InsertTag As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents InsertJavaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Panel1 As System.Windows.Forms.Panel
-    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
-    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
-    Friend WithEvents CodeTree1 As GoogleWidgetEditor.CodeTree
-    Friend WithEvents SplitContainer2 As System.Windows.Forms.SplitContainer
-    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
-    Friend WithEvents lblDescription As System.Windows.Forms.Label
     Friend WithEvents ImportWidgetFromUrlToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripRefresh As System.Windows.Forms.ToolStripButton
-    Friend WithEvents ToolStrip2 As System.Windows.Forms.ToolStrip
-    Friend WithEvents ToolStripRefreshTree As System.Windows.Forms.ToolStripButton
-    Friend WithEvents TSBAddCodeSnippet As System.Windows.Forms.ToolStripButton
-    Friend WithEvents TSBAddContent As System.Windows.Forms.ToolStripButton
-    Friend WithEvents TSBAddEnum As System.Windows.Forms.ToolStripButton
-    Friend WithEvents TSBUserPref As System.Windows.Forms.ToolStripButton
-    Friend WithEvents TSBAddRequire As System.Windows.Forms.ToolStripButton
-    Friend WithEvents TSBDelete As System.Windows.Forms.ToolStripButton
     Friend WithEvents SaveAsTemplateToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents CopyTestUrlToClipboardToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents CopyUrlToClipboardToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents TSBPreviewScreen As System.Windows.Forms.ToolStripButton
     Friend WithEvents ImportFromClipBoardToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CloseProjectToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CodeManagerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BuildAndTestShindigToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 End Class

@@ -40,16 +40,31 @@ Partial Class frmMain
     Friend WithEvents TSBBack As System.Windows.Forms.ToolStripButton
     Friend WithEvents TSBForward As System.Windows.Forms.ToolStripButton
     Friend WithEvents TSBHome As System.Windows.Forms.ToolStripButton
-    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
-    Friend WithEvents FileToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents NewToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents OpenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents toolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents SaveToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents SaveAsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents toolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents PrintToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents PrintPreviewToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents toolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
-
+    Friend WithEvents InsertReplaceTagToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InsertTag As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InsertJavaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents CodeTree1 As GoogleWidgetEditor.CodeTree
+    Friend WithEvents SplitContainer2 As System.Windows.Forms.SplitContainer
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents lblDescription As System.Windows.Forms.Label
+    Friend WithEvents ToolStripRefresh As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStrip2 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripRefreshTree As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSBAddCodeSnippet As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSBAddContent As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSBAddEnum As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSBUserPref As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSBAddRequire As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSBDelete As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSBPreviewScreen As System.Windows.Forms.ToolStripButton
+    Friend WithEvents DeleteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UndoToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator12 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents RedoToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents StripLine As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents InsertFunctionNameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 End Class
