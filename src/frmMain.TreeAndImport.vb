@@ -1,7 +1,7 @@
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The help list must be loaded before ShowInfoScreen below looks pages up in it.
         o_ClassGlobal.Help.LoadList("")
 
@@ -79,13 +79,11 @@ Partial Public Class frmMain
                 EditToolStripMenuItem1.Enabled = True
                 ShowHideMenu(True, True, False, True, True)
             ElseIf Container.ClassType = ClassContainer.enumClassType.ModulePrefs Then
-                Dim oMod As ModulePrefs = CType(Container.ClassObject, ModulePrefs)
-                ShowPropertyGrid(oMod)
+                ShowPropertyGrid(Container.ClassObject)
                 EditToolStripMenuItem1.Enabled = True
                 ShowHideMenu(True, True, False, True, True)
             ElseIf Container.ClassType = ClassContainer.enumClassType.oAuth Then
-                Dim oMod As oAuth = CType(Container.ClassObject, oAuth)
-                ShowPropertyGrid(oMod)
+                ShowPropertyGrid(Container.ClassObject)
                 EditToolStripMenuItem1.Enabled = True
                 ShowHideMenu(True, True, False, True, True)
             ElseIf Container.ClassType = ClassContainer.enumClassType.UserPrefs Or Container.ClassType = ClassContainer.enumClassType.RequireLibs Or _
@@ -111,7 +109,7 @@ Partial Public Class frmMain
         Dim Container As Object = e.Node.Tag
     End Sub
 
-    Private Sub ShowHideCutCopyPaster(ByVal Enable As Boolean)
+    Private Sub ShowHideCutCopyPaste(ByVal Enable As Boolean)
         CutToolStripMenuItem1.Enabled = Enable
         CopyToolStripMenuItem1.Enabled = Enable
         PasteToolStripMenuItem1.Enabled = Enable
@@ -129,7 +127,7 @@ Partial Public Class frmMain
         ' The code editor spans both table rows, filling the space the hidden grid would use.
         TableInput.SetRow(CodeTextBox1, 0)
         TableInput.SetRowSpan(CodeTextBox1, 2)
-        ShowHideCutCopyPaster(True)
+        ShowHideCutCopyPaste(True)
     End Sub
 
     Private Sub ShowCodePropertyGrid(Optional ByVal oProperty As Object = Nothing)
@@ -144,7 +142,7 @@ Partial Public Class frmMain
         TableInput.SetRowSpan(PropertyGrid1, 1)
         TableInput.SetRow(CodeTextBox1, 1)
         TableInput.SetRowSpan(CodeTextBox1, 1)
-        ShowHideCutCopyPaster(True)
+        ShowHideCutCopyPaste(True)
     End Sub
 
     Private Sub ShowPropertyGrid(Optional ByVal oProperty As Object = Nothing)
@@ -157,7 +155,7 @@ Partial Public Class frmMain
         ' The grid spans both rows while the code editor is hidden. Edit commands are off because
         ' there is no text to act on.
         TableInput.SetRowSpan(PropertyGrid1, 2)
-        ShowHideCutCopyPaster(False)
+        ShowHideCutCopyPaste(False)
     End Sub
 
     Private Sub ShowInfoScreen(ByVal Page As String)
@@ -181,7 +179,7 @@ Partial Public Class frmMain
                 End If
             End If
         End If
-        ShowHideCutCopyPaster(False)
+        ShowHideCutCopyPaste(False)
     End Sub
 
     Private Sub ShowPreviewScreen(ByVal Page As String, Optional ByVal AutoRefresh As Boolean = False)
@@ -190,7 +188,7 @@ Partial Public Class frmMain
         CodeTextBox1.Visible = True
         InfoBox.Visible = True
         TableInput.Visible = False
-        ShowHideCutCopyPaster(False)
+        ShowHideCutCopyPaste(False)
         InfoBox.Navigate(Page)
         ' Refresh runs straight after Navigate only when asked.
         If AutoRefresh = True Then
@@ -206,10 +204,10 @@ Partial Public Class frmMain
                 Dim OProject As Widget = CType(Project.ClassObject, Widget)
                 ' InputBox returns an empty string on Cancel, so empty input is treated as cancel
                 ' and the name cannot be cleared.
-                Dim Val As String = InputBox("Rename", "Rename", OProject.ProjectName)
-                If Val <> "" Then
-                    OProject.ProjectName = Val
-                    GgeTreeView1.SelectedNode.Text = Val
+                Dim NewName As String = InputBox("Rename", "Rename", OProject.ProjectName)
+                If NewName <> "" Then
+                    OProject.ProjectName = NewName
+                    GgeTreeView1.SelectedNode.Text = NewName
                 End If
             End If
         End If
@@ -250,7 +248,7 @@ Partial Public Class frmMain
 
         ' Any of these characters ends a token, so "function foo(a, b) {" splits into "function",
         ' "foo", "a", "b" and only "foo" is kept as a name.
-        Dim cTest() As Char = {vbCr, vbLf, _
+        Dim Separators() As Char = {vbCr, vbLf, _
                                 vbTab, _
                                 "{", "}", _
                                 ",", """", _
@@ -262,7 +260,7 @@ Partial Public Class frmMain
 
         Dim SplitText() As String
 
-        SplitText = Text.Split(cTest, StringSplitOptions.RemoveEmptyEntries)
+        SplitText = Text.Split(Separators, StringSplitOptions.RemoveEmptyEntries)
 
         Dim TakeValue As Boolean = False
         sName = ""

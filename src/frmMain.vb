@@ -68,9 +68,9 @@ Partial Public Class frmMain
         Dim myInput As String = My.Computer.FileSystem.ReadAllText(filename)
 
         Dim myXml As New XmlSerializer(GetType(Widget))
-        Dim myOptions As StringReader = New StringReader(myInput)
+        Dim myReader As New StringReader(myInput)
 
-        oWidget = (DirectCast(myXml.Deserialize(myOptions), Widget))
+        oWidget = DirectCast(myXml.Deserialize(myReader), Widget)
     End Sub
 
     Private Sub InsertJavaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InsertJavaToolStripMenuItem.Click
@@ -595,17 +595,13 @@ Partial Public Class frmMain
         Dim myInput As String = My.Computer.FileSystem.ReadAllText(filename)
 
         Dim myXml As New XmlSerializer(GetType(CodeStoreCollection))
-        Dim myOptions As StringReader = New StringReader(myInput)
+        Dim myReader As New StringReader(myInput)
 
         ' The whole collection is replaced, not merged with what was loaded before.
-        o_CodeStoreCollection = (DirectCast(myXml.Deserialize(myOptions), CodeStoreCollection))
+        o_CodeStoreCollection = DirectCast(myXml.Deserialize(myReader), CodeStoreCollection)
     End Sub
 
     Public Sub SetupCodeMenuItem()
-        Dim Name_Space As String = ""
-        Dim TopMenu As String = ""
-        Dim LastTopMenu As String = ""
-        Dim CodeMenu As ToolStripMenuItem = Nothing
         Dim oMenu As ToolStripMenuItem = Nothing
         Dim oMenuItem As ToolStripMenuItem = Nothing
 
