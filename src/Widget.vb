@@ -227,11 +227,10 @@ Public Class Widget
     ''' declaration says.
     ''' </summary>
     Public Sub Save(ByVal filename As String)
-        Dim tWidget As Widget = Me
         Dim oX As System.Xml.Serialization.XmlSerializer = New System.Xml.Serialization.XmlSerializer(GetType(Widget))
-        Dim oStringBuilder As System.IO.StringWriter = New System.IO.StringWriter
-        oX.Serialize(oStringBuilder, tWidget)
-        My.Computer.FileSystem.WriteAllText(filename, oStringBuilder.ToString, False, System.Text.Encoding.Unicode)
+        Dim oStringWriter As System.IO.StringWriter = New System.IO.StringWriter
+        oX.Serialize(oStringWriter, Me)
+        My.Computer.FileSystem.WriteAllText(filename, oStringWriter.ToString, False, System.Text.Encoding.Unicode)
     End Sub
 
     Public Sub AddRequireLibs(ByVal Feature As String)
