@@ -96,7 +96,7 @@ Partial Public Class Content
         If ViewType = "" Then
             x.AppendLine("<Content type=""html""><![CDATA[")
         Else
-            x.AppendLine("<Content type=""html"" view=""" & ViewType.ToString & """><![CDATA[")
+            x.AppendLine("<Content type=""html"" view=""" & ViewType & """><![CDATA[")
         End If
         x.AppendLine(Content)
         x.AppendLine("]]></Content>")

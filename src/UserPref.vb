@@ -140,10 +140,10 @@ Public Class UserPref
         ' Field values are escaped, so a quote or an ampersand in them keeps the XML well formed.
         If Enums.Count = 0 Then
             '<UserPref name="aNumber" datatype="int" display_name="Number " default_value="54"/>
-            Ret.AppendLine("<UserPref name='" & System.Security.SecurityElement.Escape(Name) & "' display_name='" & System.Security.SecurityElement.Escape(Display_name) & "' datatype='" & Datatype.ToString & "' default_value='" & System.Security.SecurityElement.Escape(Default_value) & "'/>")
+            Ret.AppendLine("<UserPref name='" & System.Security.SecurityElement.Escape(Name) & "' display_name='" & System.Security.SecurityElement.Escape(Display_name) & "' datatype='" & Datatype & "' default_value='" & System.Security.SecurityElement.Escape(Default_value) & "'/>")
         Else
             '<UserPref display_name="Color selection" name="Color" datatype="enum" default_value="Blue">
-            Ret.AppendLine("<UserPref name='" & System.Security.SecurityElement.Escape(Name) & "' display_name='" & System.Security.SecurityElement.Escape(Display_name) & "' datatype='" & Datatype.ToString & "' default_value='" & System.Security.SecurityElement.Escape(Default_value) & "'>")
+            Ret.AppendLine("<UserPref name='" & System.Security.SecurityElement.Escape(Name) & "' display_name='" & System.Security.SecurityElement.Escape(Display_name) & "' datatype='" & Datatype & "' default_value='" & System.Security.SecurityElement.Escape(Default_value) & "'>")
 
             For Each e As EnumValue In _enums
                 Ret.AppendLine("<EnumValue display_value='" & System.Security.SecurityElement.Escape(e.Display_value) & "' value='" & System.Security.SecurityElement.Escape(e.Value) & "'/>")

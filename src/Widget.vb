@@ -492,7 +492,7 @@ Public Class ModulePrefs
         sBuilder.AppendLine("</ModulePrefs>")
         Dim sXml As String
         For Each item As UserPref In Me.UserPrefs
-            sXml = item.BuildXml.ToString.Trim
+            sXml = item.BuildXml.Trim
             If Not String.IsNullOrEmpty(sXml) Then
                 sBuilder.AppendLine(item.BuildXml)
             End If
