@@ -46,17 +46,17 @@ Public Class CodeStoreCollection
     ''' CodeStore.enumScope.
     ''' </summary>
     Overloads Sub Add(ByVal Name As String, ByVal Name_Space As String, ByVal Description As String, ByVal Code As String, ByVal Scope As CodeSnippet.enumScope)
-        Dim oCodeSnippet As New CodeStore
-        oCodeSnippet.Name = Name
-        oCodeSnippet.Description = Description
-        oCodeSnippet.Code = Code
-        oCodeSnippet.Scope = CType(Scope, CodeStore.enumScope)
-        oCodeSnippet.Name_Space = Name_Space
-        MyBase.Add(oCodeSnippet)
+        Dim oCodeStore As New CodeStore
+        oCodeStore.Name = Name
+        oCodeStore.Description = Description
+        oCodeStore.Code = Code
+        oCodeStore.Scope = CType(Scope, CodeStore.enumScope)
+        oCodeStore.Name_Space = Name_Space
+        MyBase.Add(oCodeStore)
     End Sub
 
-    Public Overloads Sub Add(ByVal oCodeSnippet As CodeStore)
-        MyBase.Add(oCodeSnippet)
+    Public Overloads Sub Add(ByVal oCodeStore As CodeStore)
+        MyBase.Add(oCodeStore)
     End Sub
 
     Public Property IsDirty() As Boolean
