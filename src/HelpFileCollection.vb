@@ -20,8 +20,6 @@ Public Class HelpFileCollection
         Dim xmlNodes As XmlNodeList
         Dim nd As XmlNode = Nothing
         Dim xmlDoc As XmlDocument
-        Dim i As Integer
-        Dim hash As Hashtable
         Dim h As HelpList
         xmlDoc = New XmlDocument
 
