@@ -92,16 +92,16 @@ Partial Public Class Content
     ''' section, without escaping.
     ''' </summary>
     Public Overloads Overrides Function BuildXml() As String
-        Dim x As New StringBuilder
+        Dim sBuilder As New StringBuilder
         If ViewType = "" Then
-            x.AppendLine("<Content type=""html""><![CDATA[")
+            sBuilder.AppendLine("<Content type=""html""><![CDATA[")
         Else
-            x.AppendLine("<Content type=""html"" view=""" & ViewType & """><![CDATA[")
+            sBuilder.AppendLine("<Content type=""html"" view=""" & ViewType & """><![CDATA[")
         End If
-        x.AppendLine(Content)
-        x.AppendLine("]]></Content>")
+        sBuilder.AppendLine(Content)
+        sBuilder.AppendLine("]]></Content>")
 
-        Return x.ToString
+        Return sBuilder.ToString
     End Function
 
     ''' <summary>
