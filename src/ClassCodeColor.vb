@@ -23,17 +23,14 @@ Public Class ClassCodeColor
     ''' cf0 is the default. \fs20 is in half-points, so 10 pt.
     ''' </summary>
     Private Function GetRTFHeader()
-        Dim RTFHeader As String
-        RTFHeader = "{\rtf1\ansi\ansicpg1252\deff0\deflang1033{" & _
+        Return "{\rtf1\ansi\ansicpg1252\deff0\deflang1033{" & _
                     "\fonttbl{\f0\fmodern\fprq1\fcharset0 Courier New;}" & _
                     "{\f1\fswiss\fcharset0 Arial;}}" & _
                     "{\colortbl ;\red0\green128\blue0;\red0\green0\blue255;\red50\green0\blue255;}" & _
                     "{\*\generator Msftedit 5.41.21.2500;}\viewkind4\uc1\pard\f0\fs20 "
-        Return RTFHeader
     End Function
-    Private Function GetRTFFoolter()
-        Dim RTfFooter As String = "}"
-        Return RTfFooter
+    Private Function GetRTFFooter()
+        Return "}"
     End Function
     Public Sub ColorCode()
         ' Drawing stays frozen until LockWindowUpdate(0) on the last line, so any early exit must
@@ -93,7 +90,7 @@ Public Class ClassCodeColor
         Next
         _CodeEdit.Rtf = ""
         ' Each line already ends in \par. The added CRLF is ignored by RTF.
-        _CodeEdit.Rtf = GetRTFHeader() & ColoredCode & GetRTFFoolter()
+        _CodeEdit.Rtf = GetRTFHeader() & ColoredCode & GetRTFFooter()
         _CodeEdit.SelectionStart = CodeStart
         _CodeEdit.SelectionLength = CodeLength
         _CodeEdit.AutoScrollOffset = New Point(100, 100)
