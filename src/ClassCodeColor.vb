@@ -41,8 +41,8 @@ Public Class ClassCodeColor
         ' still point at the same place.
         Dim CodeStart As Integer = _CodeEdit.SelectionStart
         Dim CodeLength As Integer = _CodeEdit.SelectionLength
-        Dim CopyCheck As Boolean = False
-        Dim CopyMutiLine As Boolean = False
+        Dim InScript As Boolean = False
+        Dim InBlockComment As Boolean = False
 
         Dim ContentArray(_CodeEdit.Lines.Length - 1) As String
         ColoredCode = ""
@@ -52,22 +52,22 @@ Public Class ClassCodeColor
         ScrollPosition.GetScroll(_CodeEdit.Handle)
 
         For i As Integer = 0 To _CodeEdit.Lines.Length - 1
-            If CopyCheck = True Then
-                If _CodeEdit.Lines(i).ToString.Trim.StartsWith("//") Or _CodeEdit.Lines(i).ToString.Trim.StartsWith("<!--") Or CopyMutiLine = True Then
-                    If _CodeEdit.Lines(i).ToString.Trim.EndsWith("*/") And CopyMutiLine = True Or _CodeEdit.Lines(i).ToString.Trim.StartsWith("*/") And CopyMutiLine = True Then
+            If InScript = True Then
+                If _CodeEdit.Lines(i).ToString.Trim.StartsWith("//") Or _CodeEdit.Lines(i).ToString.Trim.StartsWith("<!--") Or InBlockComment = True Then
+                    If _CodeEdit.Lines(i).ToString.Trim.EndsWith("*/") And InBlockComment = True Or _CodeEdit.Lines(i).ToString.Trim.StartsWith("*/") And InBlockComment = True Then
                         ContentArray(i) = "\cf1 " & EscapeChars(_CodeEdit.Lines(i)) & "\cf0\par"
-                        CopyMutiLine = False
+                        InBlockComment = False
                     Else
                         ContentArray(i) = "\cf1 " & EscapeChars(_CodeEdit.Lines(i)) & "\cf0\par"
                     End If
                 ElseIf _CodeEdit.Lines(i).ToString.Trim.StartsWith("/*") And _CodeEdit.Lines(i).ToString.Trim.Contains("*/") = False Then
                     ContentArray(i) = "\cf1 " & EscapeChars(_CodeEdit.Lines(i)) & "\cf0\par"
-                    CopyMutiLine = True
+                    InBlockComment = True
                 ElseIf _CodeEdit.Lines(i).ToString.Trim.StartsWith("/*") And _CodeEdit.Lines(i).ToString.Trim.Contains("*/") = True Then
                     ContentArray(i) = "\cf1 " & EscapeChars(_CodeEdit.Lines(i)) & "\cf0\par"
-                    CopyMutiLine = False
+                    InBlockComment = False
                 ElseIf _CodeEdit.Lines(i).ToString.Trim.Contains("</script") Then
-                    CopyCheck = False
+                    InScript = False
                     ContentArray(i) = EscapeChars(_CodeEdit.Lines(i)) & "\par"
                 Else
                     ' Keyword colouring must run on escaped text and before function colouring,
@@ -78,7 +78,7 @@ Public Class ClassCodeColor
             Else
                 ' A line holding both tags does not open a block.
                 If _CodeEdit.Lines(i).ToString.Trim.Contains("<script") And _CodeEdit.Lines(i).ToString.Trim.Contains("</script") = False Then
-                    CopyCheck = True
+                    InScript = True
                     ContentArray(i) = EscapeChars(_CodeEdit.Lines(i)) & "\par"
                 Else
                     ContentArray(i) = EscapeChars(_CodeEdit.Lines(i)) & "\par"
