@@ -166,12 +166,12 @@ Public Class ClassCodeColor
     ''' </summary>
     Private Function FunctionColor(ByVal Code As String) As String
 
-        Dim Funtions() As Object = {"_IG_registerOnLoadHandler"}
+        Dim Functions() As Object = {"_IG_registerOnLoadHandler"}
         Dim CodeLine As String = Code
-        Dim Functions As String
-        For Each Functions In Funtions
-            If CodeLine.ToLower.Contains(Functions.ToLower) Then
-                CodeLine = System.Text.RegularExpressions.Regex.Replace(CodeLine, Functions, "\cf2 $0\cf0 ", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+        Dim FunctionName As String
+        For Each FunctionName In Functions
+            If CodeLine.ToLower.Contains(FunctionName.ToLower) Then
+                CodeLine = System.Text.RegularExpressions.Regex.Replace(CodeLine, FunctionName, "\cf2 $0\cf0 ", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
             End If
         Next
         Return CodeLine
