@@ -34,7 +34,7 @@ Public Class GGETreeView
 #End Region
 
 #Region "Event Handlers"
-    Private Sub CodeTree_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DoubleClick
+    Private Sub GGETreeView_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DoubleClick
         Dim TNode As TreeNode = Me.SelectedNode
         If Not TNode Is Nothing Then
             If Not TNode.Tag Is Nothing Then
@@ -44,7 +44,7 @@ Public Class GGETreeView
             End If
         End If
     End Sub
-    Private Sub CodeTree_NodeMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeNodeMouseClickEventArgs) Handles Me.NodeMouseClick
+    Private Sub GGETreeView_NodeMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeNodeMouseClickEventArgs) Handles Me.NodeMouseClick
         If Not e.Node.Tag Is Nothing Then
             If TypeOf e.Node.Tag Is ClassContainer Then
                 OnNodeSelected(e.Node.Tag)
