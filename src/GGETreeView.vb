@@ -142,12 +142,12 @@ Public Class GGETreeView
     ''' none, is skipped along with its whole subtree.
     ''' </summary>
     Private Sub RefreshNodes(ByVal TNode As TreeNode)
-        Dim TreeNodeDummy As TreeNode
-        For Each TreeNodeDummy In TNode.Nodes
-            If Not TreeNodeDummy.Tag Is Nothing Then
-                If TypeOf TreeNodeDummy.Tag Is ClassContainer Then
-                    TreeNodeDummy.Text = TreeNodeDummy.Tag.Name
-                    RefreshNodes(TreeNodeDummy)
+        Dim ChildNode As TreeNode
+        For Each ChildNode In TNode.Nodes
+            If Not ChildNode.Tag Is Nothing Then
+                If TypeOf ChildNode.Tag Is ClassContainer Then
+                    ChildNode.Text = ChildNode.Tag.Name
+                    RefreshNodes(ChildNode)
                 End If
             End If
         Next
