@@ -69,7 +69,7 @@ Public Class HelpSystem
     ''' </summary>
     Private Function AddNode(ByVal o_TreeNode As TreeNode, ByVal o_HelpItem As HelpList) As TreeNode
         Dim o_Node As TreeNode = Nothing
-        Dim o_Parent As TreeNode = Nothing
+        Dim o_Topic As TreeNode = Nothing
 
         If o_TreeNode.Nodes.ContainsKey(o_HelpItem.Category) = True Then
             o_Node = o_TreeNode.Nodes.Item(o_HelpItem.Category)
@@ -79,13 +79,13 @@ Public Class HelpSystem
         o_Node.NodeFont = New Font("Arial", 10, FontStyle.Bold)
 
         If o_Node.Nodes.ContainsKey(o_HelpItem.HelpKey) = True Then
-            o_Parent = o_Node.Nodes(o_HelpItem.HelpKey)
+            o_Topic = o_Node.Nodes(o_HelpItem.HelpKey)
         Else
-            o_Parent = o_Node.Nodes.Add(o_HelpItem.HelpKey, o_HelpItem.Description)
+            o_Topic = o_Node.Nodes.Add(o_HelpItem.HelpKey, o_HelpItem.Description)
         End If
-        o_Parent.NodeFont = New Font("Arial", 10, FontStyle.Regular)
-        o_Parent.Tag = o_HelpItem
-        Return o_Parent
+        o_Topic.NodeFont = New Font("Arial", 10, FontStyle.Regular)
+        o_Topic.Tag = o_HelpItem
+        Return o_Topic
     End Function
 
     Private Sub HelpTree_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles HelpTree.DoubleClick
