@@ -37,7 +37,6 @@ Public Class CodeTree
         o_CodeStoreCollection = DirectCast(ser.Deserialize(System.Xml.XmlReader.Create(reader, settings)), CodeStoreCollection)
     End Sub
     Public Sub LoadData(ByVal FileName As String)
-        Dim oParentNode As TreeNode = Nothing
         Me.ImageList = ImageList1
         LoadItems(FileName)
         RefreshData()
