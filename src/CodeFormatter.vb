@@ -10,11 +10,11 @@ Public Class CodeFormatter
         Dim Rest As String = Code.Trim
         Dim sb As New StringBuilder
         Dim NextLine As Boolean = False
-        Dim XMLProperty As Stack(Of String)
+        Dim OpenBrackets As Stack(Of String)
         Dim BreakBlock As Boolean = False
         Dim Quote As String = ""
         Dim Prev As String = ""
-        XMLProperty = New Stack(Of String)
+        OpenBrackets = New Stack(Of String)
         Dim i As Integer
         For i = 0 To Rest.Length - 1
             c = Rest.Substring(i, 1)
@@ -31,24 +31,24 @@ Public Class CodeFormatter
                 Select Case c
                     Case "<", "(", "{"
                         NextLine = False
-                        XMLProperty.Push(c)
+                        OpenBrackets.Push(c)
                     Case ")"
                         ' Pops are skipped on an empty stack, so an unmatched closer does not
                         ' throw.
-                        If XMLProperty.Count > 0 Then XMLProperty.Pop()
+                        If OpenBrackets.Count > 0 Then OpenBrackets.Pop()
                         NextLine = False
                     Case ">", "}"
                         NextLine = True
-                        If XMLProperty.Count > 0 Then XMLProperty.Pop()
+                        If OpenBrackets.Count > 0 Then OpenBrackets.Pop()
                     Case Else
                 End Select
                 Select Case (Prev & c)
                     Case "/*"
                         NextLine = False
-                        XMLProperty.Push(c)
+                        OpenBrackets.Push(c)
                     Case "*/"
                         NextLine = True
-                        If XMLProperty.Count > 0 Then XMLProperty.Pop()
+                        If OpenBrackets.Count > 0 Then OpenBrackets.Pop()
                     Case "//"
                         NextLine = False
                         ' The first '/' is already in the buffer. It is removed and added again
