@@ -136,8 +136,8 @@ Public Class ClassCodeColor
         For Each Key In KeyWords
             If CodeLine.ToLower.Contains(" " & Key.ToLower & " ") Then
                 Dim Pos As Integer = CodeLine.ToLower.IndexOf(" " & Key.ToLower & " ") + 1
-                Dim Temp As String = CodeLine.ToLower.Substring(Pos + Key.Length, 1)
-                Select Case Temp
+                Dim NextChar As String = CodeLine.ToLower.Substring(Pos + Key.Length, 1)
+                Select Case NextChar
                     Case "(", Chr(92)
                         CodeLine = System.Text.RegularExpressions.Regex.Replace(CodeLine, " " & Key & " ", "\cf2 $0\cf0 ", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                     Case " "
@@ -146,8 +146,8 @@ Public Class ClassCodeColor
             ElseIf CodeLine.ToLower.StartsWith(Key.ToLower) Then
                 ' A keyword at line start is coloured only when followed by '(', a backslash or a
                 ' space, so "format" is not coloured as "for".
-                Dim Temp As String = If(CodeLine.Length > Key.Length, CodeLine.ToLower.Substring(Key.Length, 1), "")
-                Select Case Temp
+                Dim NextChar As String = If(CodeLine.Length > Key.Length, CodeLine.ToLower.Substring(Key.Length, 1), "")
+                Select Case NextChar
                     Case "(", Chr(92)
                         CodeLine = Replace(CodeLine, Key, "\cf2" & CodeLine.Substring(0, Key.Length) & "\cf0", 1, 1, CompareMethod.Text)
                     Case " "
