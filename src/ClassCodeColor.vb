@@ -23,17 +23,14 @@ Public Class ClassCodeColor
     ''' cf0 is the default. \fs20 is in half-points, so 10 pt.
     ''' </summary>
     Private Function GetRTFHeader()
-        Dim RTFHeader As String
-        RTFHeader = "{\rtf1\ansi\ansicpg1252\deff0\deflang1033{" & _
+        Return "{\rtf1\ansi\ansicpg1252\deff0\deflang1033{" & _
                     "\fonttbl{\f0\fmodern\fprq1\fcharset0 Courier New;}" & _
                     "{\f1\fswiss\fcharset0 Arial;}}" & _
                     "{\colortbl ;\red0\green128\blue0;\red0\green0\blue255;\red50\green0\blue255;}" & _
                     "{\*\generator Msftedit 5.41.21.2500;}\viewkind4\uc1\pard\f0\fs20 "
-        Return RTFHeader
     End Function
-    Private Function GetRTFFoolter()
-        Dim RTfFooter As String = "}"
-        Return RTfFooter
+    Private Function GetRTFFooter()
+        Return "}"
     End Function
     Public Sub ColorCode()
         ' Drawing stays frozen until LockWindowUpdate(0) on the last line, so any early exit must
@@ -44,8 +41,8 @@ Public Class ClassCodeColor
         ' still point at the same place.
         Dim CodeStart As Integer = _CodeEdit.SelectionStart
         Dim CodeLength As Integer = _CodeEdit.SelectionLength
-        Dim CopyCheck As Boolean = False
-        Dim CopyMutiLine As Boolean = False
+        Dim InScript As Boolean = False
+        Dim InBlockComment As Boolean = False
 
         Dim ContentArray(_CodeEdit.Lines.Length - 1) As String
         ColoredCode = ""
@@ -55,22 +52,22 @@ Public Class ClassCodeColor
         ScrollPosition.GetScroll(_CodeEdit.Handle)
 
         For i As Integer = 0 To _CodeEdit.Lines.Length - 1
-            If CopyCheck = True Then
-                If _CodeEdit.Lines(i).ToString.Trim.StartsWith("//") Or _CodeEdit.Lines(i).ToString.Trim.StartsWith("<!--") Or CopyMutiLine = True Then
-                    If _CodeEdit.Lines(i).ToString.Trim.EndsWith("*/") And CopyMutiLine = True Or _CodeEdit.Lines(i).ToString.Trim.StartsWith("*/") And CopyMutiLine = True Then
+            If InScript = True Then
+                If _CodeEdit.Lines(i).ToString.Trim.StartsWith("//") Or _CodeEdit.Lines(i).ToString.Trim.StartsWith("<!--") Or InBlockComment = True Then
+                    If _CodeEdit.Lines(i).ToString.Trim.EndsWith("*/") And InBlockComment = True Or _CodeEdit.Lines(i).ToString.Trim.StartsWith("*/") And InBlockComment = True Then
                         ContentArray(i) = "\cf1 " & EscapeChars(_CodeEdit.Lines(i)) & "\cf0\par"
-                        CopyMutiLine = False
+                        InBlockComment = False
                     Else
                         ContentArray(i) = "\cf1 " & EscapeChars(_CodeEdit.Lines(i)) & "\cf0\par"
                     End If
                 ElseIf _CodeEdit.Lines(i).ToString.Trim.StartsWith("/*") And _CodeEdit.Lines(i).ToString.Trim.Contains("*/") = False Then
                     ContentArray(i) = "\cf1 " & EscapeChars(_CodeEdit.Lines(i)) & "\cf0\par"
-                    CopyMutiLine = True
+                    InBlockComment = True
                 ElseIf _CodeEdit.Lines(i).ToString.Trim.StartsWith("/*") And _CodeEdit.Lines(i).ToString.Trim.Contains("*/") = True Then
                     ContentArray(i) = "\cf1 " & EscapeChars(_CodeEdit.Lines(i)) & "\cf0\par"
-                    CopyMutiLine = False
+                    InBlockComment = False
                 ElseIf _CodeEdit.Lines(i).ToString.Trim.Contains("</script") Then
-                    CopyCheck = False
+                    InScript = False
                     ContentArray(i) = EscapeChars(_CodeEdit.Lines(i)) & "\par"
                 Else
                     ' Keyword colouring must run on escaped text and before function colouring,
@@ -81,7 +78,7 @@ Public Class ClassCodeColor
             Else
                 ' A line holding both tags does not open a block.
                 If _CodeEdit.Lines(i).ToString.Trim.Contains("<script") And _CodeEdit.Lines(i).ToString.Trim.Contains("</script") = False Then
-                    CopyCheck = True
+                    InScript = True
                     ContentArray(i) = EscapeChars(_CodeEdit.Lines(i)) & "\par"
                 Else
                     ContentArray(i) = EscapeChars(_CodeEdit.Lines(i)) & "\par"
@@ -93,7 +90,7 @@ Public Class ClassCodeColor
         Next
         _CodeEdit.Rtf = ""
         ' Each line already ends in \par. The added CRLF is ignored by RTF.
-        _CodeEdit.Rtf = GetRTFHeader() & ColoredCode & GetRTFFoolter()
+        _CodeEdit.Rtf = GetRTFHeader() & ColoredCode & GetRTFFooter()
         _CodeEdit.SelectionStart = CodeStart
         _CodeEdit.SelectionLength = CodeLength
         _CodeEdit.AutoScrollOffset = New Point(100, 100)
@@ -139,8 +136,8 @@ Public Class ClassCodeColor
         For Each Key In KeyWords
             If CodeLine.ToLower.Contains(" " & Key.ToLower & " ") Then
                 Dim Pos As Integer = CodeLine.ToLower.IndexOf(" " & Key.ToLower & " ") + 1
-                Dim Temp As String = CodeLine.ToLower.Substring(Pos + Key.Length, 1)
-                Select Case Temp
+                Dim NextChar As String = CodeLine.ToLower.Substring(Pos + Key.Length, 1)
+                Select Case NextChar
                     Case "(", Chr(92)
                         CodeLine = System.Text.RegularExpressions.Regex.Replace(CodeLine, " " & Key & " ", "\cf2 $0\cf0 ", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                     Case " "
@@ -149,8 +146,8 @@ Public Class ClassCodeColor
             ElseIf CodeLine.ToLower.StartsWith(Key.ToLower) Then
                 ' A keyword at line start is coloured only when followed by '(', a backslash or a
                 ' space, so "format" is not coloured as "for".
-                Dim Temp As String = If(CodeLine.Length > Key.Length, CodeLine.ToLower.Substring(Key.Length, 1), "")
-                Select Case Temp
+                Dim NextChar As String = If(CodeLine.Length > Key.Length, CodeLine.ToLower.Substring(Key.Length, 1), "")
+                Select Case NextChar
                     Case "(", Chr(92)
                         CodeLine = Replace(CodeLine, Key, "\cf2" & CodeLine.Substring(0, Key.Length) & "\cf0", 1, 1, CompareMethod.Text)
                     Case " "
@@ -169,12 +166,12 @@ Public Class ClassCodeColor
     ''' </summary>
     Private Function FunctionColor(ByVal Code As String) As String
 
-        Dim Funtions() As Object = {"_IG_registerOnLoadHandler"}
+        Dim Functions() As Object = {"_IG_registerOnLoadHandler"}
         Dim CodeLine As String = Code
-        Dim Functions As String
-        For Each Functions In Funtions
-            If CodeLine.ToLower.Contains(Functions.ToLower) Then
-                CodeLine = System.Text.RegularExpressions.Regex.Replace(CodeLine, Functions, "\cf2 $0\cf0 ", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+        Dim FunctionName As String
+        For Each FunctionName In Functions
+            If CodeLine.ToLower.Contains(FunctionName.ToLower) Then
+                CodeLine = System.Text.RegularExpressions.Regex.Replace(CodeLine, FunctionName, "\cf2 $0\cf0 ", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
             End If
         Next
         Return CodeLine
