@@ -1,6 +1,6 @@
 Public Class ErrorHandler
 
-    Public Shared Sub WriteLog(ByVal msg As String)
+    Public Shared Sub ShowError(ByVal msg As String)
         ' Shows the message in a blocking message box. Nothing is stored.
         MsgBox(msg)
     End Sub

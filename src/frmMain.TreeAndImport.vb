@@ -562,7 +562,7 @@ Partial Public Class frmMain
             End If
         Catch ex As Exception
             ' Download and import errors are reported, and the current project stays loaded.
-            ErrorHandler.WriteLog(ex.Message)
+            ErrorHandler.ShowError(ex.Message)
         End Try
     End Sub
 
@@ -591,7 +591,7 @@ Partial Public Class frmMain
             End If
         Catch ex As Exception
             ' Text that is not a gadget is reported, and the current project stays loaded.
-            ErrorHandler.WriteLog(ex.Message)
+            ErrorHandler.ShowError(ex.Message)
         End Try
 
 
@@ -616,7 +616,7 @@ Partial Public Class frmMain
                 End If
             End If
         Catch ex As Exception
-            ErrorHandler.WriteLog(ex.Message)
+            ErrorHandler.ShowError(ex.Message)
         End Try
     End Sub
 End Class

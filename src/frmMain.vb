@@ -113,8 +113,8 @@ Partial Public Class frmMain
             output = Nothing
 
         Catch ex As Exception
-            ' Build errors are only logged; the user sees no message.
-            ErrorHandler.WriteLog(ex.Message)
+            ' Build errors are shown in a message box.
+            ErrorHandler.ShowError(ex.Message)
         End Try
     End Sub
 
@@ -185,9 +185,9 @@ Partial Public Class frmMain
             Return True
 
         Catch ex As Exception
-            ErrorHandler.WriteLog(ex.Message)
-            ' False only when building or showing the preview throws; the error is logged, not
-            ' shown.
+            ErrorHandler.ShowError(ex.Message)
+            ' False only when building or showing the preview throws; the error is shown in a
+            ' message box.
             Return False
         End Try
     End Function
@@ -254,13 +254,13 @@ Partial Public Class frmMain
 
             ' A failed upload is reported and returns False, so the caller shows no preview.
             If Not ftpclient.Upload(My.Application.Info.DirectoryPath & "\" & o_Widget.GetCleanedProjectName & ".xml", o_Widget.GetCleanedProjectName & ".xml") Then
-                ErrorHandler.WriteLog("Error Uploading File")
+                ErrorHandler.ShowError("Error Uploading File")
                 Return False
             End If
 
             Return True
         Catch ex As Exception
-            ErrorHandler.WriteLog(ex.Message)
+            ErrorHandler.ShowError(ex.Message)
         End Try
     End Function
 
@@ -298,7 +298,7 @@ Partial Public Class frmMain
             Return True
 
         Catch ex As Exception
-            ErrorHandler.WriteLog(ex.Message)
+            ErrorHandler.ShowError(ex.Message)
 
         End Try
     End Function
@@ -325,10 +325,10 @@ Partial Public Class frmMain
             Return My.Settings.FTP_EXTERNAL_HOST & "/" & o_Widget.GetCleanedProjectName & ".xml"
 
         Catch ex As Exception
-            ErrorHandler.WriteLog(ex.Message)
+            ErrorHandler.ShowError(ex.Message)
 
         End Try
-        ' Reached only after an exception, which is logged but not shown to the user.
+        ' Reached only after an exception, which has been shown to the user.
         Return ""
     End Function
 
