@@ -78,6 +78,7 @@ Public Class Widget
         'List the Views
         Dim ContentDoc As System.Xml.XmlNode = Nothing
         Dim ThisView As Content
+        Dim ViewName As String
 
         sConvert = ""
 
@@ -165,16 +166,16 @@ Public Class Widget
         nList = xdoc.GetElementsByTagName("Content")
         For Each ContentDoc In nList
             ThisView = New Content
-            datatype = ReadXmlAttribute(ContentDoc, "view")
+            ViewName = ReadXmlAttribute(ContentDoc, "view")
             ' A view attribute sets both the view type and the name. Only when it is absent does
             ' the type attribute supply the name, and ViewType is then not set here.
-            If Not String.IsNullOrEmpty(datatype) Then
-                ThisView.ViewType = datatype
-                ThisView.Name = datatype
+            If Not String.IsNullOrEmpty(ViewName) Then
+                ThisView.ViewType = ViewName
+                ThisView.Name = ViewName
             End If
-            If datatype = "" Then
-                datatype = ReadXmlAttribute(ContentDoc, "type")
-                If Not String.IsNullOrEmpty(datatype) Then ThisView.Name = datatype
+            If ViewName = "" Then
+                ViewName = ReadXmlAttribute(ContentDoc, "type")
+                If Not String.IsNullOrEmpty(ViewName) Then ThisView.Name = ViewName
             End If
             ThisView.Description = ""
             ' InnerText returns the text of CDATA sections without their markers, so view code
