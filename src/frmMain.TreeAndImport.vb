@@ -78,11 +78,7 @@ Partial Public Class frmMain
                 ShowCodePropertyGrid(Container.ClassObject)
                 EditToolStripMenuItem1.Enabled = True
                 ShowHideMenu(True, True, False, True, True)
-            ElseIf Container.ClassType = ClassContainer.enumClassType.ModulePrefs Then
-                ShowPropertyGrid(Container.ClassObject)
-                EditToolStripMenuItem1.Enabled = True
-                ShowHideMenu(True, True, False, True, True)
-            ElseIf Container.ClassType = ClassContainer.enumClassType.oAuth Then
+            ElseIf Container.ClassType = ClassContainer.enumClassType.ModulePrefs Or Container.ClassType = ClassContainer.enumClassType.oAuth Then
                 ShowPropertyGrid(Container.ClassObject)
                 EditToolStripMenuItem1.Enabled = True
                 ShowHideMenu(True, True, False, True, True)
